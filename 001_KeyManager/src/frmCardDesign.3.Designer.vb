@@ -1,0 +1,5 @@
+Partial Class frmCardDesign
+    Inherits System.Windows.Forms.Form
+
+    'Creates ToolStripContainer
+End Class
