@@ -133,7 +133,7 @@ Public Class DataGridViewToExcel
             ' With autoSave off, each part is saved explicitly below. Close then writes the
             ' package.
             SpreadSheet = SpreadsheetDocument.Create(FileName,
-                       spreadsheetDocumentType:=
+                       type:=
                             SpreadsheetDocumentType.Workbook,
                                     autoSave:=False)
             SpreadSheet.AddWorkbookPart()

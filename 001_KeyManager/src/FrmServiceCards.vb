@@ -37,7 +37,7 @@ Public Class frmServiceCards
         tlpRooms.Dock = DockStyle.Fill
         PictureBoxSystem.Dock = DockStyle.Fill
         ' A missing logo file makes Image.FromFile throw from the constructor.
-        PictureBoxSystem.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "\OEM\BackgroundLogo.png")
+        PictureBoxSystem.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "/OEM/BackgroundLogo.png")
 
         lblIDHex.Text = My.Resources.repCardID
         lblDescription.Text = My.Resources.Description

@@ -305,30 +305,30 @@ Partial Public Class frmCardDesign
 
     Private Sub tsbuttonBringToFront_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBringToFront.Click
         Select Case SelectedControlType
-            Case ControlType.DataLabel 'Text Label
+            Case ControlTypes.DataLabel 'Text Label
                 SelectedDataLabel.BringToFront()
-            Case ControlType.DateTimeLabel 'Date Time Label
+            Case ControlTypes.DateTimeLabel 'Date Time Label
                 SelectedDateTimeLabel.BringToFront()
-            Case ControlType.DataPictureBox 'Pictue Box
+            Case ControlTypes.DataPictureBox 'Pictue Box
                 SelectedDataPictureBox.BringToFront()
-            Case ControlType.TextLabel 'Text Field
+            Case ControlTypes.TextLabel 'Text Field
                 SelectedTextLabel.BringToFront()
-            Case ControlType.FreePictureBox 'Free Image
+            Case ControlTypes.FreePictureBox 'Free Image
                 SelectedFreePictureBox.BringToFront()
         End Select
     End Sub
 
     Private Sub tsButtonSendToBack_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSendToBack.Click
         Select Case SelectedControlType
-            Case ControlType.DataLabel 'Text Label
+            Case ControlTypes.DataLabel 'Text Label
                 SelectedDataLabel.SendToBack()
-            Case ControlType.DateTimeLabel 'Date Time Label
+            Case ControlTypes.DateTimeLabel 'Date Time Label
                 SelectedDateTimeLabel.SendToBack()
-            Case ControlType.DataPictureBox 'Pictue Box
+            Case ControlTypes.DataPictureBox 'Pictue Box
                 SelectedDataPictureBox.SendToBack()
-            Case ControlType.TextLabel 'Text Field
+            Case ControlTypes.TextLabel 'Text Field
                 SelectedTextLabel.SendToBack()
-            Case ControlType.FreePictureBox 'Free Image
+            Case ControlTypes.FreePictureBox 'Free Image
                 SelectedFreePictureBox.SendToBack()
         End Select
     End Sub
@@ -457,11 +457,11 @@ Partial Public Class frmCardDesign
             ' The three alignment buttons act as one group, so exactly one is checked.
             tsButtonAlignLeft.Checked = True : tsbuttonAlignCenter.Checked = False : tsbuttonAlignRight.Checked = False
             Select Case SelectedControlType
-                Case ControlType.DataLabel
+                Case ControlTypes.DataLabel
                     SelectedDataLabel.TextAlign = ContentAlignment.TopLeft
-                Case ControlType.DateTimeLabel
+                Case ControlTypes.DateTimeLabel
                     SelectedDateTimeLabel.TextAlign = ContentAlignment.TopLeft
-                Case ControlType.TextLabel
+                Case ControlTypes.TextLabel
                     SelectedTextLabel.TextAlign = ContentAlignment.TopLeft
             End Select
         Catch ex As Exception
@@ -473,11 +473,11 @@ Partial Public Class frmCardDesign
         Try
             tsbuttonAlignCenter.Checked = True : tsButtonAlignLeft.Checked = False : tsbuttonAlignRight.Checked = False
             Select Case SelectedControlType
-                Case ControlType.DataLabel
+                Case ControlTypes.DataLabel
                     SelectedDataLabel.TextAlign = ContentAlignment.TopCenter
-                Case ControlType.DateTimeLabel
+                Case ControlTypes.DateTimeLabel
                     SelectedDateTimeLabel.TextAlign = ContentAlignment.TopCenter
-                Case ControlType.TextLabel
+                Case ControlTypes.TextLabel
                     SelectedTextLabel.TextAlign = ContentAlignment.TopCenter
             End Select
         Catch ex As Exception
@@ -489,11 +489,11 @@ Partial Public Class frmCardDesign
         Try
             tsbuttonAlignRight.Checked = True : tsButtonAlignLeft.Checked = False : tsbuttonAlignCenter.Checked = False
             Select Case SelectedControlType
-                Case ControlType.DataLabel
+                Case ControlTypes.DataLabel
                     SelectedDataLabel.TextAlign = ContentAlignment.TopRight
-                Case ControlType.DateTimeLabel
+                Case ControlTypes.DateTimeLabel
                     SelectedDateTimeLabel.TextAlign = ContentAlignment.TopRight
-                Case ControlType.TextLabel
+                Case ControlTypes.TextLabel
                     SelectedTextLabel.TextAlign = ContentAlignment.TopRight
             End Select
         Catch ex As Exception
@@ -504,13 +504,13 @@ Partial Public Class frmCardDesign
     Private Sub tsButtonFontColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFontColor.Click
         Try
             Select Case SelectedControlType
-                Case ControlType.DataLabel
+                Case ControlTypes.DataLabel
                     ' Preloads the dialog with the item's current colour so it opens on that
                     ' colour.
                     dialogFontColor.Color = SelectedDataLabel.ForeColor
-                Case ControlType.DateTimeLabel
+                Case ControlTypes.DateTimeLabel
                     dialogFontColor.Color = SelectedDateTimeLabel.ForeColor
-                Case ControlType.TextLabel
+                Case ControlTypes.TextLabel
                     dialogFontColor.Color = SelectedTextLabel.ForeColor
             End Select
 
@@ -518,11 +518,11 @@ Partial Public Class frmCardDesign
                 ' The button's text colour shows the last chosen font colour.
                 btnFontColor.ForeColor = dialogFontColor.Color
                 Select Case SelectedControlType
-                    Case ControlType.DataLabel
+                    Case ControlTypes.DataLabel
                         SelectedDataLabel.ForeColor = dialogFontColor.Color
-                    Case ControlType.DateTimeLabel
+                    Case ControlTypes.DateTimeLabel
                         SelectedDateTimeLabel.ForeColor = dialogFontColor.Color
-                    Case ControlType.TextLabel
+                    Case ControlTypes.TextLabel
                         SelectedTextLabel.ForeColor = dialogFontColor.Color
                 End Select
             End If
@@ -538,9 +538,9 @@ Partial Public Class frmCardDesign
     Private Sub tstextLabelText_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tstextLabelText.TextChanged
         Try
             Select Case SelectedControlType
-                Case ControlType.DataLabel
+                Case ControlTypes.DataLabel
                     SelectedDataLabel.Text = tstextLabelText.Text
-                Case ControlType.TextLabel
+                Case ControlTypes.TextLabel
                     SelectedTextLabel.Text = tstextLabelText.Text
             End Select
         Catch
@@ -550,7 +550,7 @@ Partial Public Class frmCardDesign
     Private Sub tscomboDateTimeFormat_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tscomboDate2.SelectedIndexChanged, tscomboDate1.SelectedIndexChanged, tscomboDate3.SelectedIndexChanged, tscomboDateTimeFormat.SelectedIndexChanged
         ' Runs only once a date label is selected and the toolbar is not being filled from a
         ' control.
-        If blnUpdateFont AndAlso SelectedControlType = ControlType.DateTimeLabel Then
+        If blnUpdateFont AndAlso SelectedControlType = ControlTypes.DateTimeLabel Then
             ' Builds the format from the three parts and the separator. Example: "dd", "/", "MM",
             ' "/", "yyyy" gives "dd/MM/yyyy". In a .NET custom format, "/" and ":" are replaced by
             ' the culture's date and time separators.
@@ -586,12 +586,12 @@ Partial Public Class frmCardDesign
             ' Cancelling the dialog leaves the current image in place.
             If dialogOpenPicture.ShowDialog <> Windows.Forms.DialogResult.OK Then Exit Sub
             Select Case SelectedControlType
-                Case ControlType.Panel
+                Case ControlTypes.ShapedPanel
                     ' Image.FromFile keeps the file open while the image is in use. Any failure,
                     ' such as an unreadable file, leaves the background unchanged and shows no
                     ' message.
                     SelectedsPanel.BackgroundImage = Image.FromFile(dialogOpenPicture.FileName)
-                Case ControlType.FreePictureBox
+                Case ControlTypes.FreePictureBox
                     SelectedFreePictureBox.BackgroundImage = Image.FromFile(dialogOpenPicture.FileName)
             End Select
         Catch
@@ -604,9 +604,9 @@ Partial Public Class frmCardDesign
             ' confirmation.
             If MsgBox(My.Resources.RemoveImageFrom & " " & tsLabelControlName.Text & "?", MsgBoxStyle.YesNo) <> MsgBoxResult.Yes Then Exit Sub
             Select Case SelectedControlType
-                Case ControlType.Panel
+                Case ControlTypes.ShapedPanel
                     SelectedsPanel.BackgroundImage = Nothing
-                Case ControlType.FreePictureBox
+                Case ControlTypes.FreePictureBox
                     SelectedFreePictureBox.BackgroundImage = Nothing
             End Select
         Catch
@@ -618,9 +618,9 @@ Partial Public Class frmCardDesign
         ' in it.
         If dialogFontColor.ShowDialog = Windows.Forms.DialogResult.OK Then
             Select Case SelectedControlType
-                Case ControlType.Panel
+                Case ControlTypes.ShapedPanel
                     SelectedsPanel.BackColor = dialogFontColor.Color
-                Case ControlType.FreePictureBox
+                Case ControlTypes.FreePictureBox
                     SelectedFreePictureBox.BackColor = dialogFontColor.Color
             End Select
         End If

@@ -21,9 +21,9 @@ Partial Public Class frmCardDesign
             ' picture goes to Transparent so the face shows through. Any other selection is left
             ' unchanged.
             Select Case SelectedControlType
-                Case ControlTypes.Panel
+                Case ControlTypes.ShapedPanel
                     SelectedsPanel.BackColor = Color.White
-                Case ControlTypes.FreePicture
+                Case ControlTypes.FreePictureBox
                     SelectedFreePictureBox.BackColor = Color.Transparent
             End Select
         Catch
@@ -64,8 +64,8 @@ Partial Public Class frmCardDesign
                         Case ControlTypes.DataLabel : OBJ = SelectedDataLabel
                         Case ControlTypes.DateTimeLabel : OBJ = SelectedDateTimeLabel
                         Case ControlTypes.TextLabel : OBJ = SelectedTextLabel
-                        Case ControlTypes.DataPicture : OBJ = SelectedDataPictureBox
-                        Case ControlTypes.FreePicture : OBJ = SelectedFreePictureBox
+                        Case ControlTypes.DataPictureBox : OBJ = SelectedDataPictureBox
+                        Case ControlTypes.FreePictureBox : OBJ = SelectedFreePictureBox
                         Case Else
                             Exit Sub
                     End Select
@@ -239,11 +239,11 @@ Partial Public Class frmCardDesign
             dataPict = TryCast(sender, DataPictureBox)
             ' Picture items have no font, so blnUpdateFont is not touched and the font strip stays
             ' disabled.
-            If SelectedControlType <> ControlTypes.DataPicture OrElse SelectedDataPictureBox.Equals(dataPict) = False Then
+            If SelectedControlType <> ControlTypes.DataPictureBox OrElse SelectedDataPictureBox.Equals(dataPict) = False Then
                 subClearSelectedItemBorder()
             End If
 
-            SelectedControlType = ControlTypes.DataPicture
+            SelectedControlType = ControlTypes.DataPictureBox
             SelectedDataPictureBox = dataPict
 
             toolstripFont.Enabled = False
@@ -267,7 +267,7 @@ Partial Public Class frmCardDesign
 
     Private Sub DataPictureBox_MouseLeave(ByVal sender As Object, ByVal e As EventArgs)
         Try
-            If sender.Equals(SelectedDataPictureBox) = False OrElse SelectedControlType <> ControlTypes.DataPicture Then
+            If sender.Equals(SelectedDataPictureBox) = False OrElse SelectedControlType <> ControlTypes.DataPictureBox Then
                 ' Picture boxes fall back to Fixed3D rather than None, so an unselected picture
                 ' still shows its outline.
                 CType(sender, DataPictureBox).BorderStyle = BorderStyle.Fixed3D
@@ -339,10 +339,10 @@ Partial Public Class frmCardDesign
         Dim FPic As FreePictureBox
         Try
             FPic = TryCast(sender, FreePictureBox)
-            If SelectedControlType <> ControlTypes.FreePicture OrElse SelectedFreePictureBox.Equals(FPic) = False Then
+            If SelectedControlType <> ControlTypes.FreePictureBox OrElse SelectedFreePictureBox.Equals(FPic) = False Then
                 subClearSelectedItemBorder()
             End If
-            SelectedControlType = ControlTypes.FreePicture
+            SelectedControlType = ControlTypes.FreePictureBox
             SelectedFreePictureBox = FPic
 
             toolstripFont.Enabled = False
@@ -366,7 +366,7 @@ Partial Public Class frmCardDesign
     Private Sub FreePictureBox_MouseLeave(ByVal sender As Object, ByVal e As EventArgs)
         Try
             ' As with data pictures, an unselected free picture returns to the Fixed3D outline.
-            If sender.Equals(SelectedFreePictureBox) = False OrElse SelectedControlType <> ControlTypes.FreePicture Then
+            If sender.Equals(SelectedFreePictureBox) = False OrElse SelectedControlType <> ControlTypes.FreePictureBox Then
                 CType(sender, FreePictureBox).BorderStyle = BorderStyle.Fixed3D
             End If
         Catch
@@ -383,10 +383,10 @@ Partial Public Class frmCardDesign
             spanel = TryCast(sender, ShapedPanel)
             ' Clicking either face selects it as a panel. Only the control and image strips are
             ' enabled for a panel.
-            If SelectedControlType <> ControlTypes.Panel OrElse SelectedsPanel.Equals(spanel) = False Then
+            If SelectedControlType <> ControlTypes.ShapedPanel OrElse SelectedsPanel.Equals(spanel) = False Then
                 subClearSelectedItemBorder()
             End If
-            SelectedControlType = ControlTypes.Panel
+            SelectedControlType = ControlTypes.ShapedPanel
             SelectedsPanel = spanel
             toolstripFont.Enabled = False
             toolstripControl.Enabled = True

@@ -20,7 +20,7 @@ Partial Public Class frmCardDesign
     Dim dblCardWidthScreen As Double = CardLong * FaktorNaZgolemuvanje
     Dim dblCardHeigthScreen As Double = CardShort * FaktorNaZgolemuvanje
     Dim strTemplatiesDir As String = My.Application.Info.DirectoryPath & "\Card designs"
-    Dim SelectedControlType As Byte = ControlType.NotSet
+    Dim SelectedControlType As Byte = ControlTypes.NoControl
     Dim blnUpdateFont As Boolean = True
     Dim white As Integer = System.Drawing.Color.White.ToArgb()
     Dim transparent As Integer = System.Drawing.Color.Transparent.ToArgb()

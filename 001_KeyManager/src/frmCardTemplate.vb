@@ -24,7 +24,7 @@ Public Class frmCardTemplate
             PictureBoxSystem.Dock = DockStyle.Fill
             ' Image.FromFile throws if the file is missing, and the Catch then skips every step
             ' below, leaving labels, grid bindings and access types unset.
-            PictureBoxSystem.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "\OEM\BackgroundLogo.png")
+            PictureBoxSystem.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "/OEM/BackgroundLogo.png")
             Me.Text = My.Resources.CardTemplate
 
             lblName.Text = My.Resources.repName

@@ -33,7 +33,7 @@ Public Class frmCardTemplates
         Me.PictureBoxSystem.Dock = DockStyle.Fill
         ' Image.FromFile throws if the file is missing, which stops the form from being
         ' constructed.
-        Me.PictureBoxSystem.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "\OEM\BackgroundLogo.png")
+        Me.PictureBoxSystem.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "/OEM/BackgroundLogo.png")
 
         Me.lblName.Text = My.Resources.repName
         Me.lblDescription.Text = My.Resources.Description

@@ -33,7 +33,7 @@ Public Class frmCards
 
     Private Sub frmCreateEventCard_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
-            If DBIsAccess Then
+            If KeyManagerSettings.DBIsAccess Then
                 ' Copy is needed because the UserName column is added below and must not change
                 ' the shared gdtCards. gdtUsers is only read, so it is not copied.
                 dtCardsCopy = gdtCards.Copy

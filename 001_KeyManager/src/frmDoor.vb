@@ -232,7 +232,7 @@ Public Class frmDoor
     Private Sub ComboDeviceModel_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ComboDeviceModel.SelectedIndexChanged
         ' The picture file is named after the model's RedBr value. A missing file just clears the
         ' image.
-        Dim imgFilename As String = String.Format("{0}\Devices\{1}.png", My.Application.Info.DirectoryPath, ComboDeviceModel.SelectedValue)
+        Dim imgFilename As String = String.Format("{0}/Devices/{1}.png", My.Application.Info.DirectoryPath, ComboDeviceModel.SelectedValue)
         If System.IO.File.Exists(imgFilename) Then
             PictureDevice.BackgroundImage = System.Drawing.Image.FromFile(imgFilename)
         Else

@@ -250,7 +250,7 @@ Partial Public Class frmDoors
 
     Private Sub ComboDeviceModel_SelectedIndexChanged(sender As Object, e As EventArgs)
         'Display picture of device
-        Dim DevicePictureFileName As String = String.Format("{0}\Devices\{1}.png",
+        Dim DevicePictureFileName As String = String.Format("{0}/Devices/{1}.png",
                                                             My.Application.Info.DirectoryPath, ComboDeviceModel.SelectedValue)
         ' The picture is looked up as Devices\<model value>.png under the program folder. A
         ' missing file clears the picture.

@@ -9,7 +9,7 @@ Public Class frmLogin
     ' This call is required by the designer.
     InitializeComponent()
     Text = My.Resources.LoginX
-    PictureLogo.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "\OEM\AppLogo.png")
+    PictureLogo.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "/OEM/AppLogo.png")
 
     lblUserName.Text = My.Resources.OperatorX
     lblPassword.Text = My.Resources.PasswordString

@@ -488,7 +488,7 @@ Public Class frmUSBReader
             comPort.Read(rcv_Crc, 0, 2)
             Dim crc = BitConverter.ToUInt16(rcv_Crc, 0)
 
-            Dim calc_crc = BitConverter.ToUInt16(modCRC.fnCRC(receiveData, 0, 0), 0)
+            Dim calc_crc = BitConverter.ToUInt16(modCRC.fnCRC(receiveData, 0, receiveData.Length), 0)
             If crc <> calc_crc Then
                 MsgBox("CRC error")
                 Return Nothing

@@ -62,7 +62,7 @@ Partial Public Class frmUsers
 
         ' Image.FromFile throws if the OEM logo file is missing. This runs outside any Try, so the
         ' exception reaches whoever creates the form.
-        PictureBoxSystem.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "\OEM\BackgroundLogo.png")
+        PictureBoxSystem.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "/OEM/BackgroundLogo.png")
 
         lblIDHex.Text = String.Format("{0} (Hex)", My.Resources.repCardID)
 

@@ -63,18 +63,18 @@ Partial Public Class frmUsers
                         selectedData.Add(CInt(row("RedBr")))
                     Next
                     ' Gives a list such as "101,102,205", or "" when no row is selected.
-                    rowCard("GuestRooms") = Join(selectedData.ToArray, ",")
+                    rowCard("GuestRooms") = Join(Array.ConvertAll(selectedData.ToArray, Function(x) x.ToString), ",")
                 Case AccessType.Floors
                     ' Rows with RedBr of 65280 (&HFF00) or more are never stored.
                     For Each row As DataRow In dtFloors.Select("(RedBr < 65280) AND (SelectedX = TRUE)")
                         selectedData.Add(CInt(row("RedBr")))
                     Next
-                    rowCard("Floors") = Join(selectedData.ToArray, ",")
+                    rowCard("Floors") = Join(Array.ConvertAll(selectedData.ToArray, Function(x) x.ToString), ",")
                 Case AccessType.Buildings
                     For Each row As DataRow In dtBuildings.Select("(RedBr < 255) AND (SelectedX = TRUE)")
                         selectedData.Add(CInt(row("RedBr")))
                     Next
-                    rowCard("Buildings") = Join(selectedData.ToArray, ",")
+                    rowCard("Buildings") = Join(Array.ConvertAll(selectedData.ToArray, Function(x) x.ToString), ",")
             End Select
 
             rowCard("Color") = lblCardColor.BackColor.ToArgb
@@ -236,7 +236,7 @@ Partial Public Class frmUsers
             If KeyManagerSettings.DBIsAccess Then
                 dtSistemm = gdtSistem
             Else
-                dtSistemm = fnSet_DA_Sistem($"SELECT Parameter = 'Detail{sTag}' FROM Sistem")
+                dtSistemm = fnSet_DA_Sistem("SELECT * FROM Sistem")
             End If
 
             ' Rows.Find needs a primary key on dtSistemm. A missing row gives Nothing, and the

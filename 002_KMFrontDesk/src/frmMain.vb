@@ -5,7 +5,7 @@ Public Class frmMain
         Me.Text = String.Format("{0} {1}, {2} database", modOEM.OEM.SoftwareName, My.Application.Info.Version, If(modKeyManagerSettings.KMFrontDeskSettings.DBIsAccess, "Microsoft Access", "SQL"))
 
         ' Image.FromFile keeps the logo file locked while the image is in use.
-        Dim imgLogo As Image = Image.FromFile($"{My.Application.Info.DirectoryPath}\OEM\BackgroundLogo.png")
+        Dim imgLogo As Image = Image.FromFile($"{My.Application.Info.DirectoryPath}/OEM/BackgroundLogo.png")
         lblTopLogo.Width = imgLogo.Width
         lblTopLogo.BackgroundImage = imgLogo
 
@@ -274,7 +274,7 @@ Public Class frmMain
 
     Private Sub BtnReplaceGuestCard_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnReplaceGuestCard.Click
         Dim frmReplace As New frmReplaceGuestCard
-        My.Forms.frmReplaceGuestCard.ShowDialog(Me)
+        frmReplace.ShowDialog(Me)
     End Sub
 
 
@@ -303,9 +303,9 @@ Public Class frmMain
         Dim newlang As KeyValuePair(Of String, String) = Languages.Find(Function(x) x.Key = DirectCast(sender, System.Windows.Forms.ToolStripMenuItem).Text)
         btnLanguage.Text = newlang.Key
         btnLanguage.Image = DirectCast(My.Resources.ResourceManager.GetObject($"img{newlang.Value}"), Image)
-        My.Application.ChangeUICulture(KMFrontDeskSettings.Language)
         ' The new language is stored in the settings and takes effect after a restart.
         KMFrontDeskSettings.Language = newlang.Value
+        My.Application.ChangeUICulture(KMFrontDeskSettings.Language)
 
         MsgBox(My.Resources.RestartApp)
     End Sub

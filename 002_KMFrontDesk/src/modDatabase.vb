@@ -101,13 +101,13 @@ Module modDatabase
     Friend Sub fnSet_DA_Cards()
         ' Only cards with Owner = 1 are loaded. The Access path of getUserFromCard searches only
         ' these rows.
-        Dim gSQL As String = "SELECT RedBr, Detail1, ValidStart, ValidEnd, GuestRooms, Blacklisted, ReplacedBy, Replacing FROM Cards WHERE Owner = 1"
+        Dim gSQL As String = "SELECT RedBr, Detail1, ValidStart, ValidEnd, GuestRooms, Blacklisted, ReplacedBy, Replacing, Options1, TZ, DoorGroups FROM Cards WHERE Owner = 1"
         Try
             gdtCards = New DataTable With {.TableName = "Cards"}
             If KMFrontDeskSettings.DBIsAccess Then
                 ' Only an UpdateCommand is set, so only modified rows can be saved. An added or
                 ' deleted row in gdtCards makes Update throw.
-                gACC_DA_Cards = New OleDb.OleDbDataAdapter(gSQL, gACC_Connection) With {.UpdateCommand = New OleDb.OleDbCommand("UPDATE Cards SET Detail1=?, ValidStart=?, ValidEnd=?, GuestRooms=?, Blacklisted=?, ReplacedBy=?, Replacing=?  WHERE RedBr = @RedBr", gACC_Connection)}
+                gACC_DA_Cards = New OleDb.OleDbDataAdapter(gSQL, gACC_Connection) With {.UpdateCommand = New OleDb.OleDbCommand("UPDATE Cards SET Detail1=?, ValidStart=?, ValidEnd=?, GuestRooms=?, Blacklisted=?, ReplacedBy=?, Replacing=?, Options1=?, TZ=?, DoorGroups=?  WHERE RedBr = @RedBr", gACC_Connection)}
 
                 ' OleDb binds parameters by position, not by name. These Add calls must stay in
                 ' the order of the placeholders, with @RedBr last.
@@ -118,6 +118,9 @@ Module modDatabase
                 gACC_DA_Cards.UpdateCommand.Parameters.Add("@Blacklisted", OleDb.OleDbType.Boolean, 0, "Blacklisted")
                 gACC_DA_Cards.UpdateCommand.Parameters.Add("@ReplacedBy", OleDb.OleDbType.Char, 14, "ReplacedBy")
                 gACC_DA_Cards.UpdateCommand.Parameters.Add("@Replacing", OleDb.OleDbType.Char, 14, "Replacing")
+                gACC_DA_Cards.UpdateCommand.Parameters.Add("@Options1", OleDb.OleDbType.UnsignedTinyInt, 0, "Options1")
+                gACC_DA_Cards.UpdateCommand.Parameters.Add("@TZ", OleDb.OleDbType.Integer, 0, "TZ")
+                gACC_DA_Cards.UpdateCommand.Parameters.Add("@DoorGroups", OleDb.OleDbType.VarChar, -1, "DoorGroups")
                 Dim p1 As OleDb.OleDbParameter = gACC_DA_Cards.UpdateCommand.Parameters.Add("@RedBr", OleDb.OleDbType.Char)
                 p1.SourceColumn = "RedBr"
                 ' The WHERE uses the key as it was loaded, so the row is still found if RedBr was
@@ -125,7 +128,7 @@ Module modDatabase
                 ' fnDatabaseUpdate returns False.
                 p1.SourceVersion = DataRowVersion.Original
             Else
-                gSQL_DA_Cards = New SqlDataAdapter(gSQL, gSQL_Connection) With {.UpdateCommand = New SqlCommand("UPDATE Cards SET Detail1 = @Detail1, ValidStart = @ValidStart, ValidEnd = @ValidEnd, GuestRooms = @GuestRooms, Blacklisted=@Blacklisted, ReplacedBy=@ReplacedBy, Replacing=@Replacing WHERE RedBr = @RedBr", gSQL_Connection)}
+                gSQL_DA_Cards = New SqlDataAdapter(gSQL, gSQL_Connection) With {.UpdateCommand = New SqlCommand("UPDATE Cards SET Detail1 = @Detail1, ValidStart = @ValidStart, ValidEnd = @ValidEnd, GuestRooms = @GuestRooms, Blacklisted=@Blacklisted, ReplacedBy=@ReplacedBy, Replacing=@Replacing, Options1=@Options1, TZ=@TZ, DoorGroups=@DoorGroups WHERE RedBr = @RedBr", gSQL_Connection)}
                 gSQL_DA_Cards.UpdateCommand.Parameters.Add("@Detail1", SqlDbType.NVarChar, 80, "Detail1")
                 gSQL_DA_Cards.UpdateCommand.Parameters.Add("@ValidStart", SqlDbType.DateTime, 8, "ValidStart")
                 gSQL_DA_Cards.UpdateCommand.Parameters.Add("@ValidEnd", SqlDbType.DateTime, 8, "ValidEnd")
@@ -133,6 +136,9 @@ Module modDatabase
                 gSQL_DA_Cards.UpdateCommand.Parameters.Add("@Blacklisted", SqlDbType.Bit, 0, "Blacklisted")
                 gSQL_DA_Cards.UpdateCommand.Parameters.Add("@ReplacedBy", SqlDbType.Char, 14, "ReplacedBy")
                 gSQL_DA_Cards.UpdateCommand.Parameters.Add("@Replacing", SqlDbType.Char, 14, "Replacing")
+                gSQL_DA_Cards.UpdateCommand.Parameters.Add("@Options1", SqlDbType.TinyInt, 0, "Options1")
+                gSQL_DA_Cards.UpdateCommand.Parameters.Add("@TZ", SqlDbType.Int, 0, "TZ")
+                gSQL_DA_Cards.UpdateCommand.Parameters.Add("@DoorGroups", SqlDbType.VarChar, -1, "DoorGroups")
                 Dim p1 As SqlParameter = gSQL_DA_Cards.UpdateCommand.Parameters.Add("@RedBr", SqlDbType.Char)
                 p1.SourceColumn = "RedBr"
                 p1.SourceVersion = DataRowVersion.Original

@@ -1,0 +1,32 @@
+' Test helpers: the forms run on the test thread, so the tests run one at a time, and every
+' message box the program shows is answered and its text kept.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+Public Module TestSupport
+
+    ''' <summary>The texts of the message boxes shown since the last Start, in order.</summary>
+    Public ReadOnly MsgBoxTexts As New List(Of String)
+    ''' <summary>The button each message box is closed with.</summary>
+    Public MsgBoxAnswer As DialogResult = DialogResult.Yes
+    Private WithEvents Closer As Timer
+
+    ''' <summary>Answers each message box (a modal loop on this thread) with MsgBoxAnswer.</summary>
+    Public Sub StartMsgBoxCatcher(Optional answer As DialogResult = DialogResult.Yes)
+        MsgBoxTexts.Clear()
+        MsgBoxAnswer = answer
+        If Closer Is Nothing Then Closer = New Timer With {.Interval = 30}
+        Closer.Start()
+    End Sub
+
+    Private Sub Closer_Tick(sender As Object, e As EventArgs) Handles Closer.Tick
+        For Each f As Form In Application.OpenForms
+            If f.GetType().Name = "MessageBoxForm" Then
+                Dim text = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                MsgBoxTexts.Add(If(text Is Nothing, f.Text, CStr(text.GetValue(f))))
+                f.DialogResult = MsgBoxAnswer
+                Exit For
+            End If
+        Next
+    End Sub
+
+End Module
