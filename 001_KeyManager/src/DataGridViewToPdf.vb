@@ -82,8 +82,9 @@ Public Class DataGridViewToPdf
 
         Dim sec As MigraDoc.DocumentObjectModel.Section = Document.AddSection()
         sec.PageSetup = Document.DefaultPageSetup.Clone()
-        sec.PageSetup.PageFormat = MigraDoc.DocumentObjectModel.PageFormat.A4
-        sec.PageSetup.Orientation = If(landscape, MigraDoc.DocumentObjectModel.Orientation.Landscape, MigraDoc.DocumentObjectModel.Orientation.Portrait)
+        ' An A4 page, its long side across when landscape.
+        sec.PageSetup.PageWidth = MigraDoc.DocumentObjectModel.Unit.FromMillimeter(If(landscape, A4Long, A4Short))
+        sec.PageSetup.PageHeight = MigraDoc.DocumentObjectModel.Unit.FromMillimeter(If(landscape, A4Short, A4Long))
         sec.PageSetup.LeftMargin = MigraDoc.DocumentObjectModel.Unit.FromMillimeter(PageMargin)
         sec.PageSetup.RightMargin = MigraDoc.DocumentObjectModel.Unit.FromMillimeter(PageMargin)
         sec.PageSetup.TopMargin = MigraDoc.DocumentObjectModel.Unit.FromMillimeter(PageMargin + 5)
@@ -154,11 +155,16 @@ Public Class DataGridViewToPdf
 
     ''' <summary>
     ''' Print the document: it is saved to a temporary file and handed to the program that prints
-    ''' PDF files on this computer.
+    ''' PDF files on this computer (on Windows its "print" verb; elsewhere CUPS, which prints PDF
+    ''' files itself, to the default printer).
     ''' </summary>
     Public Sub Print()
         Dim fileName As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), String.Format("{0:yyyyMMdd_HHmmss}_{1}.pdf", Now, Guid.NewGuid().ToString("N")))
         Save(fileName, False)
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            Process.Start(New ProcessStartInfo("lp", """" & fileName & """") With {.UseShellExecute = False})
+            Exit Sub
+        End If
         Process.Start(New ProcessStartInfo(fileName) With {.Verb = "print", .UseShellExecute = True})
     End Sub
 

@@ -77,7 +77,7 @@ Partial Public Class frmCardDesign
                         Using CurrentlyFont As Font = New Font(row("FontName").ToString(),
                                                                CSng(row("FontSize")),
                                                                CType(CInt(row("FontStyle")), FontStyle))
-                            dLbl.Font = CurrentlyFont
+                            dLbl.Font = CType(CurrentlyFont.Clone(), Font)
                         End Using
                         dLbl.TextAlign = CInt(row("TextAlign"))
                         dLbl.ForeColor = Color.FromArgb(CInt(row("FontForeColor")))
@@ -126,7 +126,7 @@ Partial Public Class frmCardDesign
                         DtimeLbl.Text = Format(Now, strFormatNow)
 
                         Using CurrentlyFont As Font = New Font(row("FontName").ToString(), CSng(row("FontSize")), CType(CInt(row("FontStyle")), FontStyle))
-                            DtimeLbl.Font = CurrentlyFont
+                            DtimeLbl.Font = CType(CurrentlyFont.Clone(), Font)
                         End Using
                         DtimeLbl.TextAlign = CInt(row("TextAlign"))
                         DtimeLbl.ForeColor = Color.FromArgb(CInt(row("FontForeColor")))
@@ -161,7 +161,7 @@ Partial Public Class frmCardDesign
                         Using CurrentlyFont As Font = New Font(row("FontName").ToString(),
                                                            CSng(row("FontSize")),
                                                            CType(CInt(row("FontStyle")), FontStyle))
-                            txtLBl.Font = CurrentlyFont
+                            txtLBl.Font = CType(CurrentlyFont.Clone(), Font)
                         End Using
 
                         txtLBl.TextAlign = CInt(row("TextAlign"))

@@ -603,19 +603,19 @@ Partial Class frmUsers
         Me.dgvCards.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvCards.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.colRedBrCard, Me.colDescription, Me.ColEnd, Me.ColAccessType, Me.ColBlacklisted, Me.colReplacedBy, Me.colReplacing})
         Me.colRedBrCard.DataPropertyName = "RedBr"
-        Me.colRedBrCard.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.DisplayedCells
+        Me.colRedBrCard.Width = 130
         Me.colDescription.DataPropertyName = "Detail1"
         Me.colDescription.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.Fill
         Me.ColEnd.DataPropertyName = "ValidEnd"
-        Me.ColEnd.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.DisplayedCells
+        Me.ColEnd.Width = 130
         Me.ColAccessType.DataPropertyName = "AccessType"
-        Me.ColAccessType.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.DisplayedCells
+        Me.ColAccessType.Width = 130
         Me.ColBlacklisted.DataPropertyName = "Blacklisted"
-        Me.ColBlacklisted.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.DisplayedCells
+        Me.ColBlacklisted.Width = 130
         Me.colReplacedBy.DataPropertyName = "ReplacedBy"
-        Me.colReplacedBy.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.DisplayedCells
+        Me.colReplacedBy.Width = 130
         Me.colReplacing.DataPropertyName = "Replacing"
-        Me.colReplacing.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.DisplayedCells
+        Me.colReplacing.Width = 130
         Me.ColEnd.DefaultCellStyle.Format = "dd.MM.yyyy HH:mm"
         Me.ColAccessType.DisplayStyle = System.Windows.Forms.DataGridViewComboBoxDisplayStyle.Nothing
         Me.btnAddCard.AutoSize = True
@@ -752,6 +752,7 @@ Partial Class frmUsers
         Me.dgvGroups.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvGroups.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.colGroupSelectOFF, Me.colNameGroup, Me.ColRedBrGroup})
         Me.colGroupSelectOFF.Image = My.Resources.Resources.imgChecked
+        Me.colGroupSelectOFF.HeaderText = ""
         Me.colGroupSelectOFF.Width = 30
         Me.colNameGroup.DataPropertyName = "Name"
         Me.colNameGroup.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.Fill
@@ -769,6 +770,7 @@ Partial Class frmUsers
         Me.dgvGroupsOFF.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvGroupsOFF.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.colGroupSelectON, Me.colGroupNameOFF, Me.ColRedBrGroupOFF})
         Me.colGroupSelectON.Image = My.Resources.Resources.imgUnchecked
+        Me.colGroupSelectON.HeaderText = ""
         Me.colGroupSelectON.Width = 30
         Me.colGroupNameOFF.DataPropertyName = "Name"
         Me.colGroupNameOFF.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.Fill
@@ -830,6 +832,7 @@ Partial Class frmUsers
         Me.dgvGuestDoorsXPR.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvGuestDoorsXPR.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.ColSelectDoorXPR, Me.ColDoorNameXPR, Me.colRedBrGuestsXPR})
         Me.ColSelectDoorXPR.Image = My.Resources.Resources.imgChecked
+        Me.ColSelectDoorXPR.HeaderText = ""
         Me.ColSelectDoorXPR.Width = 30
         Me.ColDoorNameXPR.DataPropertyName = "Name"
         Me.ColDoorNameXPR.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.Fill
@@ -847,6 +850,7 @@ Partial Class frmUsers
         Me.dgvGuestDoorsXPROFF.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvGuestDoorsXPROFF.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.ColSelectDoorXPROFF, Me.ColDoorNameXPROFF, Me.colRedBrGuestsXPROFF})
         Me.ColSelectDoorXPROFF.Image = My.Resources.Resources.imgUnchecked
+        Me.ColSelectDoorXPROFF.HeaderText = ""
         Me.ColSelectDoorXPROFF.Width = 30
         Me.ColDoorNameXPROFF.DataPropertyName = "Name"
         Me.ColDoorNameXPROFF.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.Fill
@@ -864,6 +868,7 @@ Partial Class frmUsers
         Me.dgvGuestDoorsUZ.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvGuestDoorsUZ.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.ColSelectDoorUZ, Me.ColDoorNameUZ, Me.colRedBrGuestsUZ})
         Me.ColSelectDoorUZ.Image = My.Resources.Resources.imgChecked
+        Me.ColSelectDoorUZ.HeaderText = ""
         Me.ColSelectDoorUZ.Width = 30
         Me.ColDoorNameUZ.DataPropertyName = "Name"
         Me.ColDoorNameUZ.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.Fill
@@ -881,6 +886,7 @@ Partial Class frmUsers
         Me.dgvGuestDoorsUZOFF.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvGuestDoorsUZOFF.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.ColSelectDoorUZOff, Me.ColDoorNameUZOFF, Me.colRedBrGuestsUZOFF})
         Me.ColSelectDoorUZOff.Image = My.Resources.Resources.imgUnchecked
+        Me.ColSelectDoorUZOff.HeaderText = ""
         Me.ColSelectDoorUZOff.Width = 30
         Me.ColDoorNameUZOFF.DataPropertyName = "Name"
         Me.ColDoorNameUZOFF.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.Fill
@@ -928,6 +934,7 @@ Partial Class frmUsers
         Me.dgvFloors.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvFloors.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.colSelectFloor, Me.ColFloorName, Me.colRedBrFlors})
         Me.colSelectFloor.Image = My.Resources.Resources.imgChecked
+        Me.colSelectFloor.HeaderText = ""
         Me.colSelectFloor.Width = 30
         Me.ColFloorName.DataPropertyName = "Name"
         Me.ColFloorName.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.Fill
@@ -945,6 +952,7 @@ Partial Class frmUsers
         Me.dgvFloorsOFF.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvFloorsOFF.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.colSelectFloorOFF, Me.ColFloorNameOFF, Me.colRedBrFlorsOFF})
         Me.colSelectFloorOFF.Image = My.Resources.Resources.imgUnchecked
+        Me.colSelectFloorOFF.HeaderText = ""
         Me.colSelectFloorOFF.Width = 30
         Me.ColFloorNameOFF.DataPropertyName = "Name"
         Me.ColFloorNameOFF.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.Fill
@@ -984,6 +992,7 @@ Partial Class frmUsers
         Me.dgvBuildings.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvBuildings.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.colSelectBuilding, Me.colBuildingName, Me.colRedBrBuildings})
         Me.colSelectBuilding.Image = My.Resources.Resources.imgChecked
+        Me.colSelectBuilding.HeaderText = ""
         Me.colSelectBuilding.Width = 30
         Me.colBuildingName.DataPropertyName = "Name"
         Me.colBuildingName.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.Fill
@@ -1001,6 +1010,7 @@ Partial Class frmUsers
         Me.dgvBuildingsOFF.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvBuildingsOFF.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.colSelectBuildingOFF, Me.colBuildingNameOFF, Me.colRedBrBuildingsOFF})
         Me.colSelectBuildingOFF.Image = My.Resources.Resources.imgUnchecked
+        Me.colSelectBuildingOFF.HeaderText = ""
         Me.colSelectBuildingOFF.Width = 30
         Me.colBuildingNameOFF.DataPropertyName = "Name"
         Me.colBuildingNameOFF.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.Fill
@@ -1018,6 +1028,7 @@ Partial Class frmUsers
         Me.ClientSize = New System.Drawing.Size(1200, 760)
         Me.Controls.Add(Me.TableLayoutPanel1)
         Me.Name = "frmUsers"
+        Me.WindowState = System.Windows.Forms.FormWindowState.Maximized
         Me.ResumeLayout(False)
     End Sub
 

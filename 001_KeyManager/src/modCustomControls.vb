@@ -36,8 +36,12 @@ Module modCustomControls
         End Sub
 
         Public Overrides Sub InitializeEditingControl(ByVal rowIndex As Integer, ByVal initialFormattedValue As Object, ByVal dataGridViewCellStyle As DataGridViewCellStyle)
-            MyBase.InitializeEditingControl(rowIndex, initialFormattedValue, dataGridViewCellStyle)
             Dim ctl As CalendarEditingControl = CType(DataGridView.EditingControl, CalendarEditingControl)
+            ' Mono's text box cell puts its own text box in as the grid's editing control, so there
+            ' the base is left out (Mono's DataGridView has already placed the picker).
+            If Type.GetType("Mono.Runtime") Is Nothing Then
+                MyBase.InitializeEditingControl(rowIndex, initialFormattedValue, dataGridViewCellStyle)
+            End If
             ' An empty cell starts the picker on today's date.
             If IsDBNull(Me.Value) OrElse Me.Value Is Nothing Then
                 ctl.Value = CType(Me.DefaultNewRowValue, Date)

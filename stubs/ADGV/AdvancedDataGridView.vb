@@ -62,6 +62,23 @@ Namespace ADGV
             Return DefaultCellBehavior
         End Function
 
+        ''' <summary>
+        ''' A picture cell shows its bytes as an image, and an empty one (DBNull) the image of its
+        ''' cell style's NullValue or none, as the framework's grid does (Mono's grid throws there).
+        ''' </summary>
+        Protected Overrides Sub OnCellFormatting(e As DataGridViewCellFormattingEventArgs)
+            If e.ColumnIndex >= 0 AndAlso TypeOf Columns(e.ColumnIndex) Is DataGridViewImageColumn Then
+                If e.Value Is DBNull.Value Then
+                    e.Value = TryCast(e.CellStyle.NullValue, Image)
+                    e.FormattingApplied = True
+                ElseIf TypeOf e.Value Is Byte() Then
+                    e.Value = New System.Drawing.ImageConverter().ConvertFrom(e.Value)
+                    e.FormattingApplied = True
+                End If
+            End If
+            MyBase.OnCellFormatting(e)
+        End Sub
+
         Protected Overrides Sub OnColumnHeaderMouseClick(e As DataGridViewCellMouseEventArgs)
             MyBase.OnColumnHeaderMouseClick(e)
             If e.Button <> MouseButtons.Left OrElse e.ColumnIndex < 0 Then Exit Sub
@@ -195,7 +212,7 @@ Namespace ADGV
         End Function
 
         Private Function ValueText(value As Object) As String
-            If value Is DBNull.Value Then Return "(Blanks)"
+            If value Is DBNull.Value OrElse value.Equals("") Then Return "(Blanks)"
             If TypeOf value Is Date Then
                 Select Case Grouping()
                     Case ADGVFilterMenuDateTimeGrouping.Year : Return CDate(value).ToString("yyyy")

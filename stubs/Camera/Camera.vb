@@ -171,7 +171,10 @@ Namespace Camera_NET
 
         Public WriteOnly Property OverlayBitmap As Bitmap
             Set(value As Bitmap)
-                _Overlay = value
+                ' Pixels in the colour key become transparent, so only the drawn lines show over
+                ' the video.
+                _Overlay = If(value Is Nothing, Nothing, New Bitmap(value))
+                If _Overlay IsNot Nothing Then _Overlay.MakeTransparent(GDIColorKey)
                 Invalidate()
             End Set
         End Property
@@ -294,13 +297,7 @@ Namespace Camera_NET
             If Not CameraCreated OrElse Frame Is Nothing Then Exit Sub
             Dim r = VideoRect()
             e.Graphics.DrawImage(Frame, r, Zoom, GraphicsUnit.Pixel)
-            If MixerEnabled AndAlso _Overlay IsNot Nothing Then
-                ' Pixels in the colour key are left out, so only the drawn lines show over the video.
-                Using attr As New Imaging.ImageAttributes
-                    attr.SetColorKey(GDIColorKey, GDIColorKey)
-                    e.Graphics.DrawImage(_Overlay, r, 0, 0, _Overlay.Width, _Overlay.Height, GraphicsUnit.Pixel, attr)
-                End Using
-            End If
+            If MixerEnabled AndAlso _Overlay IsNot Nothing Then e.Graphics.DrawImage(_Overlay, r)
         End Sub
 
         Protected Overrides Sub Dispose(disposing As Boolean)

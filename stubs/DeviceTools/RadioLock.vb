@@ -9,7 +9,7 @@
 '                                    Bluetooth entry; serial number and firmware version
 '                                    major.minor.build (1 and 1.0.0 if left out)
 ' The lock keeps a clock (unset, it starts at 1 January 2000 when the program starts), an event
-' log stamped with that clock, its firmware version and the settings segments it was sent.
+' log stamped with that clock and its firmware version; settings segments it is sent are logged.
 
 Imports System.IO
 Imports System.IO.Ports
@@ -142,7 +142,6 @@ Namespace UZ.Lib
         ''' </summary>
         Friend ClockOffset As TimeSpan = New Date(2000, 1, 1) - Now
         Friend ReadOnly Events As New List(Of String)
-        Friend ReadOnly Segments As New Dictionary(Of ClexSerWin.ProtoLib.ClexPublic.cpb_mdm_segm_t, Byte())
 
         Sub New()
             Dim setting = If(Environment.GetEnvironmentVariable("KM_SIM_LOCK"), "").Split(","c)
@@ -206,7 +205,6 @@ Namespace CpbLib
                 result.ErrorCode = ClexSerWin.ProtoLib.ClexPublic.CpbError.enErr.enFileError
             Else
                 Dim data = IO.File.ReadAllBytes(fileName)
-                UZ.Lib.SimulatedLock.Segments(segment) = data
                 If segment = ClexSerWin.ProtoLib.ClexPublic.cpb_mdm_segm_t.CPB_SEGM_MDM Then UZ.Lib.SimulatedLock.Events.Clear()
                 UZ.Lib.SimulatedLock.Log(String.Format("Segment {0} loaded ({1} bytes)", segment, data.Length))
                 result.ErrorCode = ClexSerWin.ProtoLib.ClexPublic.CpbError.enErr.enOK

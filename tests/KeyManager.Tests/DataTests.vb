@@ -31,6 +31,7 @@ Public Class DataTests
         NewSiteName = site
         SiteDialogFiller.Start()
         CreateNewAccessSite()
+        SiteDialogFiller.Stop()
         LoggedSite.SiteName = site
         LoadSiteTables()
     End Sub
@@ -46,6 +47,7 @@ Public Class DataTests
             frm.Show()
             SiteDialogFiller.Start()
             frm.btnAddSite.PerformClick()
+            SiteDialogFiller.Stop()
             frm.comboSite.Text = "DataLogin"
             frm.txtUsername.Text = "admin"
             frm.txtPassword.Text = "wrong"
