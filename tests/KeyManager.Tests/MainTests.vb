@@ -7,7 +7,7 @@ Public Class MainTests
     Private SiteName As String
     Private HotelMode As Boolean
 
-    ''' <summary>Fills the next dialog that opens: the new site (name, mode, Save) or the login.</summary>
+    ''' <summary>Fills the next dialog that opens: the new site (name, mode, Save), the login or a new password.</summary>
     Private Sub DialogFiller_Tick(sender As Object, e As EventArgs) Handles DialogFiller.Tick
         For Each f As Form In Application.OpenForms
             If Not f.Visible Then Continue For
@@ -27,6 +27,14 @@ Public Class MainTests
                 login.txtUsername.Text = "admin"
                 login.txtPassword.Text = "admin"
                 login.btnLogin.PerformClick()
+                Exit For
+            End If
+            Dim password As frmChangePassword = TryCast(f, frmChangePassword)
+            If password IsNot Nothing Then
+                DialogFiller.Stop()
+                password.txtPasswordNew.Text = "n3w"
+                password.txtPasswordConfirm.Text = "n3w"
+                DirectCast(password.Controls.Find("btnSave", True).Single, Button).PerformClick()
                 Exit For
             End If
         Next
@@ -70,10 +78,15 @@ Public Class MainTests
             Assert.True(item.Enabled AndAlso item.Available, item.Name)
         Next
 
+        ' The operator's own password, changed from the site menu, is the one the login checks.
+        DialogFiller.Start()
+        main.mnuChangePassword.PerformClick()
+        Assert.Equal({Key_Manager.My.Resources.Passwordchanged}, MsgBoxTexts)
+        Assert.Equal("n3w", fnSet_DA_Operators("SELECT * FROM Operators").Rows.Find(LoggedSite.OperatorRedBr)("Lozinka"))
+
         main.BtnCloseSite.PerformClick()
         Assert.True(main.BtnOpenSite.Enabled)
         Assert.False(main.btnHardware.Enabled)
-        Assert.Empty(MsgBoxTexts)
     End Sub
 
     <Fact>
