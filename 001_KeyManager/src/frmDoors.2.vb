@@ -243,7 +243,9 @@ Partial Public Class frmDoors
         EnableControls(dgvDoors.RowCount > 0)
     End Sub
     Private Sub dgvDoors_RowsRemoved(sender As Object, e As DataGridViewRowsRemovedEventArgs) Handles dgvDoors.RowsRemoved
-        EnableControls(dgvDoors.RowCount > 0)
+        ' Mono's grid empties itself here when its data source resets and refills it without
+        ' RowsAdded, so the rows are counted once it is done.
+        BeginInvoke(New Action(Sub() EnableControls(dgvDoors.RowCount > 0)))
     End Sub
     Private Sub btnAllGroups_Click(sender As Object, e As EventArgs) Handles btnAllGroups.Click
         For Each row As DataGridViewRow In dgvExitDoors.Rows

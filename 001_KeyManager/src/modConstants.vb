@@ -34,7 +34,8 @@ Module modConstants
     Building = Buildings
     Complex = EntireSystem
     Unlimited = EntireSystem
-    Credit = 4
+    ' frmCardTemplates shows the logo for Unlimited and Credit, frmCardTemplate for types 0 and 3.
+    Credit = Rooms
   End Enum
 
   Friend Enum AccessType As Byte

@@ -497,6 +497,8 @@ Module modDatabase
         Next
         Seeds.Add(New SeedRow With {.Table = "Departments", .Columns = "Name", .Values = {"Default"}})
         Seeds.Add(New SeedRow With {.Table = "Buildings", .Columns = "RedBr, Name", .Values = {1, "Building 1"}})
+        ' frmDoor selects the first floor on opening and saves no door or room without one.
+        Seeds.Add(New SeedRow With {.Table = "Floors", .Columns = "RedBr, Name, Building", .Values = {(1 << 8) + 1, "Floor 1", 1}})
         ' Numbered 1 and 2 by the database, in this order.
         For Each UserName As String In {"Guests", "Service"}
             Seeds.Add(New SeedRow With {.Table = "Users", .Columns = "Name, EmployeeID, Department, Phones, Emails, Detail1, Detail2, Detail3, Detail4, Detail5, Detail6", .Values = {UserName, "", 1, "", "", "", "", "", "", "", ""}})

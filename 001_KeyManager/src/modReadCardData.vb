@@ -42,7 +42,6 @@ Module modReadCardData
                                 MsgBox(My.Resources.Resources.CannotReadCard & vbCrLf & My.Resources.Resources.ID_type_0 & ": " & ResaultGetCardID.IDString & vbCrLf & My.Resources.Resources.CardType & ": " & [Enum].GetName(GetType(MifareTypes), ResaultGetCardID.MifareType))
                                 Exit Sub
                             End If
-                            bytelistUZ.AddRange(readResultBlock.BlockData)
                             ' Only the first two bytes are compared with the header. A mismatch
                             ' falls through to the generic message at the end.
                             If BitConverter.ToUInt16(readResultBlock.BlockData, 0) = BitConverter.ToUInt16(UZDefaults.AuthorisationHeader, 0) Then
@@ -50,10 +49,8 @@ Module modReadCardData
                                 Dim dataOK As Boolean = True
                                 Dim strUZ As String
 
-                                ' The buffer already starts with block 0 of sector+3, and i = 0
-                                ' appends that block again, giving 7 blocks or 112 bytes.
-                                ' ShowUserCardDataUZ reads fixed offsets, so changing the start
-                                ' index or the order moves its fields.
+                                ' The six blocks give 96 bytes, header first, as the card writer
+                                ' lays them out; ShowUserCardDataUZ reads fixed offsets.
                                 For i As Integer = 0 To 5
                                     ' i \ 3 picks the sector and i Mod 3 the block, so blocks 0 to
                                     ' 2 of sector+3 are read, then blocks 0 to 2 of sector+4.
@@ -531,11 +528,11 @@ readNewCard:
         Next
         Dim BitDoors As New BitArray(bytDoors)
 
-        ' BitArray counts bits from the low bit of byte 0, and bit i means door &HFF0000 + i. Bit
-        ' 10 (byte 1, value 4) is door 16711690. Bit 0 is not checked.
+        ' BitArray counts bits from the low bit of byte 0, and bit i means door &HFF0100 + i, as the
+        ' card writer numbers them. Bit 10 (byte 1, value 4) is door 16711946. Bit 0 is not checked.
         For i As Integer = 1 To 255
             If BitDoors(i) Then
-                Dim intDoor As Integer = &HFF0000 + i
+                Dim intDoor As Integer = &HFF0100 + i
                 Dim strDoor As String = "?"
                 rowTemp = dtblDoors.Rows.Find(intDoor)
                 If rowTemp IsNot Nothing Then strDoor = rowTemp.Item("Name").ToString
