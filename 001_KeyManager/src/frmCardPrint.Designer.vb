@@ -34,7 +34,7 @@ Partial Class frmCardPrint
         Me.tsbHelp = New System.Windows.Forms.ToolStripButton()
         Me.PrintDocument1 = New System.Drawing.Printing.PrintDocument()
         Me.ToolStripContainer1 = New System.Windows.Forms.ToolStripContainer()
-        Me.PrintPreviewControl1 = New System.Windows.Forms.PrintPreviewControl()
+        Me.PrintPreviewControl1 = New DocumentPrintPreviewControl()
         Me.tsMain.SuspendLayout()
         Me.ToolStripContainer1.ContentPanel.SuspendLayout()
         Me.ToolStripContainer1.TopToolStripPanel.SuspendLayout()

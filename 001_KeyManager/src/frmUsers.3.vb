@@ -285,8 +285,8 @@ Partial Public Class frmUsers
     End Sub
 
     Private Sub btnRestoreDoorsXPR_Click(sender As Object, e As EventArgs) Handles btnRestoreDoorsXPR.Click
-        ' GuestRooms has to be a comma-separated list of integers, and rowCard has to be set.
-        Dim RoomsArray() As Integer = Array.ConvertAll(Split(rowCard.Item("GuestRooms").ToString, ","), Function(x) CInt(x))
+        ' GuestRooms is a comma-separated list of integers, empty for none, and rowCard has to be set.
+        Dim RoomsArray() As Integer = Array.ConvertAll(rowCard.Item("GuestRooms").ToString.Split({","c}, StringSplitOptions.RemoveEmptyEntries), Function(x) CInt(x))
         For Each Door As DataRow In dtDoors.Select(String.Format("(DoorType = {0}) AND (DeviceModel IN {1})", 1, "(1,2,9)"))
             ' Every door in the set is assigned, not just the ones in the list, so Restore
             ' replaces the current selection instead of adding to it.
@@ -320,7 +320,7 @@ Partial Public Class frmUsers
     End Sub
 
     Private Sub btnRestoreDoorsUZ_Click(sender As Object, e As EventArgs) Handles btnRestoreDoorsUZ.Click
-        Dim RoomsArray() As Integer = Array.ConvertAll(Split(rowCard.Item("GuestRooms").ToString, ","), Function(x) CInt(x))
+        Dim RoomsArray() As Integer = Array.ConvertAll(rowCard.Item("GuestRooms").ToString.Split({","c}, StringSplitOptions.RemoveEmptyEntries), Function(x) CInt(x))
         For Each Door As DataRow In dtDoors.Select(String.Format("(DoorType = {0}) AND (DeviceModel IN {1})", 1, "(6,7,8)"))
             Door.Item("SelectedX") = RoomsArray.Contains(CInt(Door.Item("RedBr")))
         Next

@@ -1,5 +1,5 @@
 ' Users (frmUsers): a cardholder added through Add user gets a card from the reader, and the card
-' is written and read back. The site is made with Add site and opened as the main window does
+' is written and read back, replaced, set blacklisted and deleted. The site is made with Add site and opened as the main window does
 ' after a login; the reader stand-in holds one DESFire card whose memory is kept in a new folder.
 Public Class UsersTests
     Implements IDisposable
@@ -65,6 +65,17 @@ Public Class UsersTests
         frm.Show()
     End Sub
 
+    ''' <summary>Alice, added through Add user, with a card for each UID, added from the reader in turn.</summary>
+    Private Sub AddAliceWithCards(ParamArray cardUIDs() As String)
+        UserName = "Alice"
+        frm.btnAdd.PerformClick()
+        frm.TabControlUsers.SelectedTab = frm.TabCards
+        For Each uid As String In cardUIDs
+            Environment.SetEnvironmentVariable("DESKTOPREADER_CARD", "desfire:" & uid)
+            frm.btnAddCard.PerformClick()
+        Next
+    End Sub
+
     ''' <summary>After each test: the form and the site are closed and no dialog is filled any more.</summary>
     Public Sub Dispose() Implements IDisposable.Dispose
         DialogFiller.Stop()
@@ -109,6 +120,65 @@ Public Class UsersTests
         Assert.Equal(DialogResult.Cancel, UserDialog.DialogResult)
         Assert.Equal(2, fnSet_DA_Users("SELECT * FROM Users").Rows.Count)
         Assert.Empty(MsgBoxTexts)
+    End Sub
+
+    <Fact>
+    Public Sub ExpiredFirstOfTwoCardsIsDeleted()
+        StartMsgBoxCatcher()
+        OpenUsers("UsersDelete", "04A1B2C3D4E5F6")
+        AddAliceWithCards("04A1B2C3D4E5F6", "04998877665544")
+        ' The first card is entered and issued again with an end already past, so it may go.
+        Environment.SetEnvironmentVariable("DESKTOPREADER_CARD", "desfire:04A1B2C3D4E5F6")
+        frm.dgvCards.CurrentCell = frm.dgvCards.Item(0, 0)
+        frm.dtpTo.Value = Now.AddDays(-1)
+        frm.btnWriteCard.PerformClick()
+        MsgBoxTexts.Clear()
+
+        frm.btnDeleteCard.PerformClick()
+
+        Assert.Equal("04998877665544", fnSet_DA_Cards("SELECT * FROM Cards").Rows.Cast(Of DataRow).Single()("RedBr"))
+        ' The card left behind is the one now shown.
+        Assert.Equal("04998877665544", frm.lblCardIDHex.Text)
+        Assert.Single(MsgBoxTexts)
+    End Sub
+
+    <Fact>
+    Public Sub ReplacedCardIsBlacklistedAndLinkedToItsReplacement()
+        StartMsgBoxCatcher()
+        OpenUsers("UsersReplace", "04A1B2C3D4E5F6")
+        AddAliceWithCards("04A1B2C3D4E5F6")
+        Environment.SetEnvironmentVariable("DESKTOPREADER_CARD", "desfire:04AABBCCDDEEFF")
+
+        frm.btnReplaceCard.PerformClick()
+
+        Dim cards As DataTable = fnSet_DA_Cards("SELECT * FROM Cards")
+        Dim oldCard As DataRow = cards.Rows.Find("04A1B2C3D4E5F6")
+        Dim newCard As DataRow = cards.Rows.Find("04AABBCCDDEEFF")
+        Assert.True(CBool(oldCard("Blacklisted")))
+        Assert.Equal("04AABBCCDDEEFF", oldCard("ReplacedBy"))
+        Assert.False(CBool(newCard("Blacklisted")))
+        Assert.Equal("04A1B2C3D4E5F6", newCard("Replacing"))
+        Assert.Equal(oldCard("Owner"), newCard("Owner"))
+    End Sub
+
+    <Fact>
+    Public Sub CardIsBlacklistedOnlyWhenTheQuestionIsConfirmed()
+        StartMsgBoxCatcher(DialogResult.No)
+        OpenUsers("UsersBlacklist", "04A1B2C3D4E5F6")
+        AddAliceWithCards("04A1B2C3D4E5F6")
+        ' A click on the box ticks it first, then raises MouseClick.
+        Dim click As Reflection.MethodInfo = GetType(Control).GetMethod("OnMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Dim blacklisted = Function() CBool(fnSet_DA_Cards("SELECT * FROM Cards").Rows(0)("Blacklisted"))
+
+        frm.CheckBlasklisted.Checked = True
+        click.Invoke(frm.CheckBlasklisted, {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)})
+        Assert.False(frm.CheckBlasklisted.Checked)
+        Assert.False(blacklisted())
+
+        MsgBoxAnswer = DialogResult.Yes
+        frm.CheckBlasklisted.Checked = True
+        click.Invoke(frm.CheckBlasklisted, {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)})
+        Assert.True(blacklisted())
     End Sub
 
 End Class
