@@ -402,7 +402,7 @@ Partial Public Class frmUsers
         End If
         Try
             ' Permission is checked against the access type of the current grid row.
-            If CheckCardsRights(dgvCards.CurrentRow.Cells(ColAccessType.Index).Value.ToString) = False Then
+            If CheckCardsRights(dgvCards.CurrentRow.Cells(ColAccessType.Index).FormattedValue.ToString) = False Then
                 MsgBox(String.Format("{0} {1} {2}", My.Resources.Resources.NoCardPermission, dgvCards.CurrentRow.Cells(ColAccessType.Index).Value, My.Resources.Resources.Cards))
                 Exit Sub
             End If

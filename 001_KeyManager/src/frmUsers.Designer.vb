@@ -150,7 +150,7 @@ Partial Class frmUsers
         Me.colRedBrCard = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.colDescription = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.ColEnd = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.ColAccessType = New System.Windows.Forms.DataGridViewComboBoxColumn()
+        Me.ColAccessType = New LookupComboBoxColumn()
         Me.ColBlacklisted = New System.Windows.Forms.DataGridViewCheckBoxColumn()
         Me.colReplacedBy = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.colReplacing = New System.Windows.Forms.DataGridViewTextBoxColumn()

@@ -146,7 +146,7 @@ Partial Public Class frmUsers
         Try
             ' Rights are checked against the access type shown in the card grid, not the edit
             ' combo.
-            If CheckCardsRights(dgvCards.CurrentRow.Cells(ColAccessType.Index).Value.ToString) = False Then
+            If CheckCardsRights(dgvCards.CurrentRow.Cells(ColAccessType.Index).FormattedValue.ToString) = False Then
                 MsgBox(String.Format("{0} {1} {2}", My.Resources.NoCardPermission, dgvCards.CurrentRow.Cells(ColAccessType.Index).Value, My.Resources.Cards))
                 Exit Sub
             End If

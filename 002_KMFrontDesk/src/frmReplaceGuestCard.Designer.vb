@@ -27,7 +27,7 @@ Partial Class frmReplaceGuestCard
         Me.btnExit = New System.Windows.Forms.Button()
         Me.btnReplaceCard = New System.Windows.Forms.Button()
         Me.dgvCards = New System.Windows.Forms.DataGridView()
-        Me.colRoom = New System.Windows.Forms.DataGridViewComboBoxColumn()
+        Me.colRoom = New LookupComboBoxColumn()
         Me.colDescription = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.ColEnd = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.ColBlacklisted = New System.Windows.Forms.DataGridViewCheckBoxColumn()
