@@ -181,4 +181,23 @@ Public Class UsersTests
         Assert.True(blacklisted())
     End Sub
 
+    <Fact>
+    Public Sub CardIsReplacedOnlyWithTheRightForItsAccessType()
+        StartMsgBoxCatcher()
+        OpenUsers("UsersRights", "04A1B2C3D4E5F6")
+        AddAliceWithCards("04A1B2C3D4E5F6")
+        Environment.SetEnvironmentVariable("DESKTOPREADER_CARD", "desfire:04AABBCCDDEEFF")
+        Dim shownType As String = frm.dgvCards.CurrentRow.Cells(frm.ColAccessType.Index).FormattedValue.ToString
+        Dim right As String = {"usercard", "floorcard", "buildingcard", "sitecard"}(Array.IndexOf({Key_Manager.My.Resources.AccessType0, Key_Manager.My.Resources.AccessType1, Key_Manager.My.Resources.AccessType2, Key_Manager.My.Resources.AccessType3}, shownType))
+
+        LoggedSite.OperatorPermissions = {"reports"}
+        frm.btnReplaceCard.PerformClick()
+        Assert.StartsWith(Key_Manager.My.Resources.NoCardPermission, MsgBoxTexts.Last)
+        Assert.Null(fnSet_DA_Cards("SELECT * FROM Cards").Rows.Find("04AABBCCDDEEFF"))
+
+        LoggedSite.OperatorPermissions = {right}
+        frm.btnReplaceCard.PerformClick()
+        Assert.NotNull(fnSet_DA_Cards("SELECT * FROM Cards").Rows.Find("04AABBCCDDEEFF"))
+    End Sub
+
 End Class
