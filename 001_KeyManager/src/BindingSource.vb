@@ -23,7 +23,9 @@ Friend Class BindingSource
         Set(ByVal value As Object)
             Dim view As DataView = TryCast(value, DataView)
             Dim rowFilter As String = If(view Is Nothing, Nothing, view.RowFilter)
-            Dim sortOrder As String = If(view Is Nothing, Nothing, view.Sort)
+            ' Mono writes a view's sort back with its column names in brackets ("[RedBr]"), which it
+            ' then refuses when the view is bound again.
+            Dim sortOrder As String = If(view Is Nothing, Nothing, view.Sort.Replace("[", "").Replace("]", ""))
             MyBase.DataSource = value
             If view IsNot Nothing Then
                 MyBase.Filter = rowFilter

@@ -33,7 +33,7 @@ Partial Class frmBuildings
         Me.dgvFloors = New System.Windows.Forms.DataGridView()
         Me.colFloor = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.ButtonHelp = New System.Windows.Forms.Button()
-        Me.dgvBuildings = New System.Windows.Forms.DataGridView()
+        Me.dgvBuildings = New BoundDataGridView()
         Me.colName = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.btnExit = New System.Windows.Forms.Button()
         Me.TableLayoutPanel1.SuspendLayout()

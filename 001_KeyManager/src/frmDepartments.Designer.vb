@@ -30,7 +30,7 @@ Partial Class frmDepartments
         Me.btnEdit = New System.Windows.Forms.Button()
         Me.btnAdd = New System.Windows.Forms.Button()
         Me.ButtonHelp = New System.Windows.Forms.Button()
-        Me.dgvDepartments = New System.Windows.Forms.DataGridView()
+        Me.dgvDepartments = New BoundDataGridView()
         Me.colName = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.TableLayoutPanel1.SuspendLayout()
         Me.flpButtons.SuspendLayout()

@@ -30,7 +30,7 @@ Partial Class frmDoorGroups
         Me.btnAdd = New System.Windows.Forms.Button()
         Me.btnAddAllDoorgroups = New System.Windows.Forms.Button()
         Me.ButtonHelp = New System.Windows.Forms.Button()
-        Me.dgvDoorGroups = New System.Windows.Forms.DataGridView()
+        Me.dgvDoorGroups = New BoundDataGridView()
         Me.ColRedBr = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.colName = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.dgvDoors = New System.Windows.Forms.DataGridView()

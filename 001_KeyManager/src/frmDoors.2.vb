@@ -244,8 +244,8 @@ Partial Public Class frmDoors
     End Sub
     Private Sub dgvDoors_RowsRemoved(sender As Object, e As DataGridViewRowsRemovedEventArgs) Handles dgvDoors.RowsRemoved
         ' Mono's grid empties itself here when its data source resets and refills it without
-        ' RowsAdded, so the rows are counted once it is done.
-        BeginInvoke(New Action(Sub() EnableControls(dgvDoors.RowCount > 0)))
+        ' RowsAdded, so the rows are counted once it is done (a closed form is left alone).
+        If IsHandleCreated Then BeginInvoke(New Action(Sub() EnableControls(dgvDoors.RowCount > 0)))
     End Sub
     Private Sub btnAllGroups_Click(sender As Object, e As EventArgs) Handles btnAllGroups.Click
         For Each row As DataGridViewRow In dgvExitDoors.Rows

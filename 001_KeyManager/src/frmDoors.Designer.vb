@@ -112,7 +112,7 @@ Partial Class frmDoors
         Me.dtpCardDate = New System.Windows.Forms.DateTimePicker()
         Me.CheckCardTime = New System.Windows.Forms.CheckBox()
         Me.ButtonHelp = New System.Windows.Forms.Button()
-        Me.dgvDoors = New System.Windows.Forms.DataGridView()
+        Me.dgvDoors = New BoundDataGridView()
         Me.colName = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.flpMainButtons = New System.Windows.Forms.FlowLayoutPanel()
         Me.flpUserButtons = New System.Windows.Forms.FlowLayoutPanel()

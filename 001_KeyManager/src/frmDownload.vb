@@ -51,7 +51,7 @@ Public Class frmDownload
                 For i As Integer = 0 To sFiles.Count - 1
                     ' Keep only the bare site name, e.g. "C:\Repo\North.zip" becomes "North".
                     ' Clicks rebuild the .zip, .accdb and .laccdb paths from this column.
-                    Dim parts As String() = Split(sFiles(i), "\")
+                    Dim parts As String() = Split(sFiles(i), Path.DirectorySeparatorChar)
                     sFiles(i) = parts.Last
                     sFiles(i) = Strings.Left(sFiles(i), sFiles(i).Length - 4)
                 Next

@@ -38,7 +38,7 @@ Public Class frmRestore
 
                 If FullNamesList.Count > 0 Then
                     For i = 0 To FullNamesList.Count - 1
-                        FullNamesList(i) = Split(FullNamesList(i), "\").Last
+                        FullNamesList(i) = Split(FullNamesList(i), Path.DirectorySeparatorChar).Last
                         ' The file search above also matches sites whose names only begin with
                         ' this one, so this exact pattern filters those out.
                         If FullNamesList(i) Like ($"{modVarijabli.LoggedSite.SiteName} ####.##.## ##.##.##.accdb") Then

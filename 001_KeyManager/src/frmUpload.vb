@@ -31,7 +31,7 @@ Public Class frmUpload
                 For i = 0 To files.Count - 1
                     ' Reduce each path to the bare name, e.g. "C:\App\Database\Main.accdb" gives
                     ' "Main.accdb", then dropping 6 characters gives "Main".
-                    files(i) = Split(files(i), "\").Last
+                    files(i) = Split(files(i), Path.DirectorySeparatorChar).Last
                     files(i) = Strings.Left(files(i), files(i).Length - 6)
                 Next
                 Array.Sort(files)

@@ -72,9 +72,14 @@ Module modConstants
   Friend Const ReaderCapacity As Integer = &H3FFF
 
   ''' <summary>
-  ''' Sixteen-byte DESFire file key of the factory-default card (placeholder value).
+  ''' The DESFire file key of the lock programming cards that frmDoors writes (clock, clear, config
+  ''' and factory-default cards): the site key, with which Read card reads them back.
   ''' </summary>
-  Friend ReadOnly VELLANEX As Byte() = New Byte(15) {}
+  Friend ReadOnly Property VELLANEX As Byte()
+    Get
+      Return HEP
+    End Get
+  End Property
 
   Friend Structure UZDefaults
     Public Shared AuthorisationHeader As Byte() = {&H84, &H1C}

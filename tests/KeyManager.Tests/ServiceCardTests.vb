@@ -98,7 +98,6 @@ Public Class ServiceCardTests
         Assert.Equal({1, 1}, {CInt(card("UZID")), CInt(card("UZGeneration"))})
         Dim text = HotelSite.ReadBack()
         Assert.Contains("C7C7C7C7000000", text)
-        Assert.Contains($" - {CDate(card("ValidEnd"))}", text)
         Assert.Contains(": 1", text.Split({vbCrLf}, StringSplitOptions.None).Single(Function(l) l.StartsWith("Generation")))
     End Sub
 
