@@ -169,7 +169,6 @@ Partial Class frmChangePassword
         '
         Me.btnSave.AutoSize = True
         Me.btnSave.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
-        Me.btnSave.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.btnSave.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.btnSave.Image = My.Resources.Resources.imgOK
         Me.btnSave.Location = New System.Drawing.Point(237, 4)

@@ -27,8 +27,8 @@ Public Class frmChangePassword
         If txtPasswordNew.Text = txtPasswordConfirm.Text Then
             DialogResult = DialogResult.OK
         Else
-            ' The button's designer DialogResult of OK would close the dialog; resetting to None
-            ' keeps it open after a mismatch.
+            ' The button has no DialogResult of its own (Mono closes the dialog on it before this
+            ' handler runs), so a mismatch keeps the dialog open.
             DialogResult = DialogResult.None
             lblPasswordMismatch.Visible = True
         End If

@@ -40,11 +40,12 @@ Public Class FrontDeskTests
             Run(db, "CREATE TABLE ProgramLog (RedBr INTEGER PRIMARY KEY AUTOINCREMENT, EventTime DATETIME, Operator INT, Event INT, Detail1 TEXT(255), CardID TEXT(50))")
             For Each setting As String In ("HotelMode=True|HEP=1,2,3,4,5,6,7,8,9,10,11,12,13,14,15,16|ProjectCode=4660|Card Sector=1|GuestStartHour=14:00|" &
                     "EnableGuestStartHourChange=False|EnableGuestFromDate=False|GuestEndHour=12:00|EnableGuestEndHourChange=False|GuestDefaultDays=1|" &
-                    "GuestMaxDays=30|GuestDescription=False|GuestDefaultTimeZone=1|EnableGuestTimeZoneDoors=False|GuestOptionalDoorGroups=").Split("|"c)
+                    "GuestMaxDays=30|GuestDescription=False|GuestDefaultTimeZone=1|EnableGuestTimeZoneDoors=False|GuestOptionalDoorGroups=2").Split("|"c)
                 Run(db, "INSERT INTO Sistem VALUES (@p0, @p1)", setting.Split("="c))
             Next
             Run(db, "INSERT INTO Doors VALUES (@p0, @p1, @p2, @p3, @p4, @p5, @p6)", 257, "Room 101", 1, 1, 0, "", 0)
             Run(db, "INSERT INTO DoorGroups VALUES (@p0, @p1)", 1, "Default")
+            Run(db, "INSERT INTO DoorGroups VALUES (@p0, @p1)", 2, "Pool")
             Run(db, "INSERT INTO TimeZones VALUES (@p0, @p1, @p2, @p3)", 1, "Always", 9437439, 0)
             Run(db, "INSERT INTO Operators (Name, Login, Lozinka, Permissions) VALUES (@p0, @p1, @p2, @p3)", "Administrator", "admin", "admin", "full")
             ' Two blank guest cards, as Key Manager's Create guest cards registers them.
@@ -110,6 +111,24 @@ Public Class FrontDeskTests
         Assert.Equal("257", saved("GuestRooms"))
         Assert.Equal(Today.AddHours(14), saved("ValidStart"))
         Assert.Equal(Today.AddDays(3).AddHours(12), saved("ValidEnd"))
+        main.Close()
+    End Sub
+
+    <Fact>
+    Public Sub OptionalDoorGroupMovedToAllowedGoesOnTheCard()
+        StartMsgBoxCatcher()
+        Dim main As frmMain = OpenSite(CardA)
+        Dim cell As Rectangle = main.dgvGroupsOFF.GetCellDisplayRectangle(main.colGroupSelectON.Index, 0, False)
+        Dim click As New MouseEventArgs(MouseButtons.Left, 1, cell.X + cell.Width \ 2, cell.Y + cell.Height \ 2, 0)
+        ' The grid's own mouse handling, in the order the control raises it for a click.
+        For Each handler In {"OnMouseDown", "OnMouseClick", "OnMouseUp"}
+            GetType(Control).GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(main.dgvGroupsOFF, {click})
+        Next
+
+        Assert.Equal({0, 1}, {main.dgvGroupsOFF.RowCount, main.dgvGroups.RowCount})
+        IssueGuestCard(main)
+        modDatabase.fnSet_DA_Cards()
+        Assert.Equal("2", modDatabase.gdtCards.Rows.Find(CardA)("DoorGroups"))
         main.Close()
     End Sub
 

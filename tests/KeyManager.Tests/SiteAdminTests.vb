@@ -99,6 +99,7 @@ Public Class SiteAdminTests
         Return m
     End Function
 
+    ''' <summary>A click on a grid cell, handed to the form's own CellClick handler.</summary>
     Private Function Invoke(frm As Form, handler As String, column As Integer, row As Integer) As Object
         Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
         Return frm.GetType.GetMethod(handler, flags).Invoke(frm, {Nothing, New DataGridViewCellEventArgs(column, row)})
@@ -113,6 +114,7 @@ Public Class SiteAdminTests
         RepositoryFolder = ""
         ZIPPassword = ""
         File.Delete(SettingsFile)
+        If Directory.Exists(Temp) Then Directory.Delete(Temp, True)
     End Sub
 
     <Fact>
@@ -294,11 +296,17 @@ Public Class SiteAdminTests
         Dim m As MDI_Main = OpenAccessSite("Restored")
         Dim backups As String = Path.Combine(Folder, "Database", "RepositoryBackup")
         If Directory.Exists(backups) Then Array.ForEach(Directory.GetFiles(backups, "Restored *.accdb"), Sub(f) File.Delete(f))
+        ' Without a folder the backup is refused; the next one goes to the folder it proposes.
         Fill(Of frmBackupDatabase)(Sub(d)
+                                       Dim proposed As String = d.txtFolder.Text
+                                       d.txtFolder.Text = ""
+                                       d.btnBackup.PerformClick()
+                                       d.txtFolder.Text = proposed
                                        d.btnBackup.PerformClick()
                                        d.btnExit.PerformClick()
                                    End Sub)
         Run(Sub() m.mnuBackup.PerformClick())
+        Assert.Equal(Key_Manager.My.Resources.SelectBackupLocation, MsgBoxTexts(0))
         Assert.Single(Directory.GetFiles(backups, "Restored ????.??.?? ??.??.??.accdb"))
 
         AddDepartment("Kitchen")
@@ -391,14 +399,16 @@ Public Class SiteAdminTests
         Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext)
         For Each url As String In {New Uri(update).AbsoluteUri, New Uri(update & ".missing").AbsoluteUri}
             modOEM.OEM.UpdateURL = url
-            Fill(Of frmUpdate)(Sub(d)
-                                   Dim limit As Date = Now.AddSeconds(10)
-                                   Do While d.TextBoxUpdteDetails.Text = "" AndAlso Now < limit
-                                       Application.DoEvents()
-                                   Loop
-                                   details.Add(d.TextBoxUpdteDetails.Text)
-                                   d.btnClose.PerformClick()
-                               End Sub)
+            ' Taken up once the check has written its result; until then the dialog is left alone.
+            Steps.Enqueue(Function(f)
+                              Dim d As frmUpdate = TryCast(f, frmUpdate)
+                              If d Is Nothing OrElse d.TextBoxUpdteDetails.Text = "" Then Return False
+                              Steps.Dequeue()
+                              Handled.Add(d)
+                              details.Add(d.TextBoxUpdteDetails.Text)
+                              d.BeginInvoke(New MethodInvoker(Sub() d.btnClose.PerformClick()))
+                              Return True
+                          End Function)
             Run(Sub() m.mnuUpdate.PerformClick())
         Next
         Threading.SynchronizationContext.SetSynchronizationContext(context)
