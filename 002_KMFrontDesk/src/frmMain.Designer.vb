@@ -117,6 +117,7 @@ Partial Class frmMain
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.btnIssueCard.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
         Me.btnIssueCard.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.btnIssueCard.Enabled = False
         Me.btnIssueCard.FlatAppearance.BorderColor = System.Drawing.Color.Blue
         Me.btnIssueCard.FlatAppearance.BorderSize = 3
         Me.btnIssueCard.FlatStyle = System.Windows.Forms.FlatStyle.Popup

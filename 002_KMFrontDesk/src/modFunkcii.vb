@@ -120,6 +120,7 @@ Module modFunkcii
         LoggedSite.ProjectCodeUint = 0
 
         frmMain.lblSiteOpened.Text = ""
+        frmMain.btnIssueCard.Enabled = False
         frmMain.btnReadCard.Enabled = False
         frmMain.BtnReplaceGuestCard.Enabled = False
         frmMain.BtnDatabaseSetup.Visible = True

@@ -168,6 +168,15 @@ Public Class FrontDeskTests
         Assert.Equal({KM_Front_Desk.My.Resources.InvalidOperatorNamePassword}, MsgBoxTexts)
     End Sub
 
+    <Fact>
+    Public Sub CardButtonsAreOffOnceTheSiteIsClosed()
+        Dim main As frmMain = OpenSite(CardA)
+        Assert.True(main.btnIssueCard.Enabled)
+        modFunkcii.CloseSite(True)
+        Assert.False(main.btnIssueCard.Enabled OrElse main.btnReadCard.Enabled OrElse main.BtnReplaceGuestCard.Enabled)
+        main.Close()
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         LoginFiller.Stop()
         For Each main As frmMain In Application.OpenForms.OfType(Of frmMain).ToList
