@@ -139,9 +139,9 @@ Module modDatabase
             If KeyManagerSettings.DBIsAccess Then
                 adapterAccess = New OleDb.OleDbDataAdapter(SQLCommand, gACC_Connection)
                 With adapterAccess
-                    .InsertCommand = New OleDb.OleDbCommand(fnInsertCommandText(TableName, Function(x) "?"), gACC_Connection)
-                    .UpdateCommand = New OleDb.OleDbCommand(fnUpdateCommandText(TableName, Function(x) "?"), gACC_Connection)
-                    .DeleteCommand = New OleDb.OleDbCommand(fnDeleteCommandText(TableName, Function(x) "?"), gACC_Connection)
+                    .InsertCommand = New OleDb.OleDbCommand(fnInsertCommandText(TableName, Columns, Function(x) "?"), gACC_Connection)
+                    .UpdateCommand = New OleDb.OleDbCommand(fnUpdateCommandText(TableName, Columns, Function(x) "?"), gACC_Connection)
+                    .DeleteCommand = New OleDb.OleDbCommand(fnDeleteCommandText(TableName, Columns, Function(x) "?"), gACC_Connection)
                     ' OleDb binds by position: the parameters follow the order of the "?" marks.
                     For Each col As String() In fnWrittenColumns(Columns)
                         .InsertCommand.Parameters.Add("@" & col(0), fnOleDbType(col(1)), 0, col(0))
@@ -155,9 +155,9 @@ Module modDatabase
             Else
                 adapterSQL = New SqlClient.SqlDataAdapter(SQLCommand, gSQL_Connection)
                 With adapterSQL
-                    .InsertCommand = New SqlClient.SqlCommand(fnInsertCommandText(TableName, Function(x) "@" & x), gSQL_Connection)
-                    .UpdateCommand = New SqlClient.SqlCommand(fnUpdateCommandText(TableName, Function(x) "@" & x), gSQL_Connection)
-                    .DeleteCommand = New SqlClient.SqlCommand(fnDeleteCommandText(TableName, Function(x) "@" & x), gSQL_Connection)
+                    .InsertCommand = New SqlClient.SqlCommand(fnInsertCommandText(TableName, Columns, Function(x) "@" & x), gSQL_Connection)
+                    .UpdateCommand = New SqlClient.SqlCommand(fnUpdateCommandText(TableName, Columns, Function(x) "@" & x), gSQL_Connection)
+                    .DeleteCommand = New SqlClient.SqlCommand(fnDeleteCommandText(TableName, Columns, Function(x) "@" & x), gSQL_Connection)
                     For Each col As String() In fnWrittenColumns(Columns)
                         .InsertCommand.Parameters.Add("@" & col(0), fnSqlDbType(col(1)), 0, col(0))
                         .UpdateCommand.Parameters.Add("@" & col(0), fnSqlDbType(col(1)), 0, col(0))
@@ -190,18 +190,18 @@ Module modDatabase
         Return Columns.Where(Function(x) x(1) <> "COUNTER").ToList
     End Function
 
-    Private Function fnInsertCommandText(ByVal TableName As String, ByVal Marker As Func(Of String, String)) As String
-        Dim Columns As List(Of String()) = fnWrittenColumns(fnTableColumns(TableName))
-        Return $"INSERT INTO [{TableName}] ({String.Join(", ", Columns.Select(Function(x) $"[{x(0)}]"))}) VALUES ({String.Join(", ", Columns.Select(Function(x) Marker(x(0))))})"
+    Private Function fnInsertCommandText(ByVal TableName As String, ByVal Columns As List(Of String()), ByVal Marker As Func(Of String, String)) As String
+        Dim Written As List(Of String()) = fnWrittenColumns(Columns)
+        Return $"INSERT INTO [{TableName}] ({String.Join(", ", Written.Select(Function(x) $"[{x(0)}]"))}) VALUES ({String.Join(", ", Written.Select(Function(x) Marker(x(0))))})"
     End Function
 
-    Private Function fnUpdateCommandText(ByVal TableName As String, ByVal Marker As Func(Of String, String)) As String
-        Dim Key As String = fnTableColumns(TableName)(0)(0)
-        Return $"UPDATE [{TableName}] SET {String.Join(", ", fnWrittenColumns(fnTableColumns(TableName)).Select(Function(x) $"[{x(0)}] = {Marker(x(0))}"))} WHERE [{Key}] = {Marker("Original_" & Key)}"
+    Private Function fnUpdateCommandText(ByVal TableName As String, ByVal Columns As List(Of String()), ByVal Marker As Func(Of String, String)) As String
+        Dim Key As String = Columns(0)(0)
+        Return $"UPDATE [{TableName}] SET {String.Join(", ", fnWrittenColumns(Columns).Select(Function(x) $"[{x(0)}] = {Marker(x(0))}"))} WHERE [{Key}] = {Marker("Original_" & Key)}"
     End Function
 
-    Private Function fnDeleteCommandText(ByVal TableName As String, ByVal Marker As Func(Of String, String)) As String
-        Dim Key As String = fnTableColumns(TableName)(0)(0)
+    Private Function fnDeleteCommandText(ByVal TableName As String, ByVal Columns As List(Of String()), ByVal Marker As Func(Of String, String)) As String
+        Dim Key As String = Columns(0)(0)
         Return $"DELETE FROM [{TableName}] WHERE [{Key}] = {Marker("Original_" & Key)}"
     End Function
 
