@@ -35,7 +35,7 @@ Partial Class frmServiceCards
         Me.btnWriteCard = New System.Windows.Forms.Button()
         Me.btnAddCard = New System.Windows.Forms.Button()
         Me.btnDeleteCard = New System.Windows.Forms.Button()
-        Me.dgvCards = New System.Windows.Forms.DataGridView()
+        Me.dgvCards = New BoundDataGridView()
         Me.dgvGuestDoorsUZOFF = New BoundDataGridView()
         Me.ColSelectDoorUZOff = New System.Windows.Forms.DataGridViewImageColumn()
         Me.ColDoorNameUZOFF = New System.Windows.Forms.DataGridViewTextBoxColumn()

@@ -56,9 +56,6 @@ Partial Public Class frmCardDesign
                 Case "ValidStart", "ValidEnd"
                     'datetime label
                     Dim dtLabel As New DateTimeLabel With {.Name = strLocalControlName, .Text = Format(Now, "dd/MM/yyyy"), .AutoSize = True}
-                    dtLabel.Refresh()
-                    dtLabel.AutoSize = False
-                    dtLabel.Width = intCardHeightScreen
                     dtLabel.Left = 20
                     dtLabel.Top = 20
                     dtLabel.BackColor = Color.Transparent
@@ -69,6 +66,10 @@ Partial Public Class frmCardDesign
                         dtLabel.FrontSide = False
                         spanelBack.Controls.Add(dtLabel)
                     End If
+                    ' Sized once it is on its side, in that side's font.
+                    dtLabel.Refresh()
+                    dtLabel.AutoSize = False
+                    dtLabel.Width = intCardHeightScreen
                     dtLabel.BringToFront()
                     dtLabel.DisplayText = tsmiCurrent.Text
                     dtLabel.DataItem = tsmiCurrent.Tag.ToString
@@ -101,9 +102,6 @@ Partial Public Class frmCardDesign
                     ' Same autosize-then-fix sequence as the date label, so the height fits the
                     ' font.
                     sLabel.AutoSize = True
-                    sLabel.Refresh()
-                    sLabel.AutoSize = False
-                    sLabel.Width = intCardHeightScreen
                     sLabel.Left = 20
                     sLabel.Top = 20
                     sLabel.BackColor = Color.Transparent
@@ -114,6 +112,10 @@ Partial Public Class frmCardDesign
                         sLabel.FrontSide = False
                         spanelBack.Controls.Add(sLabel)
                     End If
+                    ' Sized once it is on its side, in that side's font.
+                    sLabel.Refresh()
+                    sLabel.AutoSize = False
+                    sLabel.Width = intCardHeightScreen
                     sLabel.BringToFront()
                     sLabel.DisplayText = tsmiCurrent.Text
                     sLabel.DataItem = tsmiCurrent.Tag.ToString
@@ -198,9 +200,6 @@ Partial Public Class frmCardDesign
 
             Dim textLabel As New TextLabel With {.Name = strControlName, .Text = My.Resources.EnterTextHere}
             textLabel.AutoSize = True
-            textLabel.Refresh()
-            textLabel.AutoSize = False
-            textLabel.Width = intCardHeightScreen
             textLabel.Left = 20
             textLabel.Top = 20
             textLabel.BackColor = Color.Transparent
@@ -215,6 +214,10 @@ Partial Public Class frmCardDesign
                 textLabel.FrontSide = False
                 spanelBack.Controls.Add(textLabel)
             End If
+            ' Sized once it is on its side, in that side's font.
+            textLabel.Refresh()
+            textLabel.AutoSize = False
+            textLabel.Width = intCardHeightScreen
             textLabel.BringToFront()
 
             'Attach event handlers

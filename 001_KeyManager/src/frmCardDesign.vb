@@ -32,6 +32,10 @@ Partial Public Class frmCardDesign
         InitializeComponent()
 
         ' Add any initialization after the InitializeComponent() call.
+        ' The toolbar panel and the label-text box keep their designed size; Mono would size the
+        ' panel to fewer than its eight rows, hiding the last toolbars, and the box to no width.
+        ToolStripContainer1.TopToolStripPanel.AutoSize = False
+        tstextLabelText.TextBox.MinimumSize = New Size(250, 0)
         Me.Text = My.Resources.CardDesign
         Me.tsmiFile.Text = My.Resources.File
         Me.tsmiNew.Text = My.Resources.New1

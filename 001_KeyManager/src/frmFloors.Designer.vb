@@ -50,7 +50,7 @@ Partial Class frmFloors
         Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 60.0!))
         Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 40.0!))
         Me.TableLayoutPanel1.Controls.Add(Me.flpButtons, 1, 1)
-        Me.TableLayoutPanel1.Controls.Add(Me.dgvRooms, 1, 0)
+        Me.TableLayoutPanel1.Controls.Add(Me.dgvRooms, 2, 0)
         Me.TableLayoutPanel1.Controls.Add(Me.ButtonHelp, 0, 1)
         Me.TableLayoutPanel1.Controls.Add(Me.btnExit, 2, 1)
         Me.TableLayoutPanel1.Controls.Add(Me.dgvFloors, 0, 0)

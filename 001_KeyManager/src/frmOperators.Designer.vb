@@ -50,7 +50,7 @@ Partial Class frmOperators
         Me.CheckSiteCards = New System.Windows.Forms.CheckBox()
         Me.CheckCreateGuestCards = New System.Windows.Forms.CheckBox()
         Me.CheckIssueGuestCard = New System.Windows.Forms.CheckBox()
-        Me.dgvOperators = New System.Windows.Forms.DataGridView()
+        Me.dgvOperators = New BoundDataGridView()
         Me.colName = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.flpOperatorsButtons = New System.Windows.Forms.FlowLayoutPanel()
         Me.btnDeleteOperator = New System.Windows.Forms.Button()

@@ -28,6 +28,11 @@ Public Class DesignTests
             frm.spanelFront.BackColor = Color.LightBlue
             Dim before As List(Of String) = Items(frm.spanelFront)
             Assert.Equal(5, before.Count)
+            ' Every toolbar shows, the label-text box keeps its width, and the text item is as high as its side's font.
+            Dim toolbars As Control = frm.ToolStripContainer1.TopToolStripPanel
+            Assert.All(toolbars.Controls.Cast(Of Control), Sub(t) Assert.InRange(t.Bottom, 1, toolbars.Height))
+            Assert.Equal(250, frm.tstextLabelText.Width)
+            Assert.InRange(frm.spanelFront.Controls.OfType(Of TextLabel).Single.Height, frm.spanelFront.Font.Height, 100)
 
             Assert.True(CBool(CallPrivate(frm, "fnSaveProject", file)))
             CallPrivate(frm, "subClearDesign")

@@ -167,6 +167,29 @@ Public Class HardwareTests
     End Sub
 
     <Fact>
+    Public Sub DoorClickedIsLoadedAndADeletedOneIsShownNoMore()
+        StartMsgBoxCatcher()
+        OpenNewSite("HwDoorClick")
+        Dim frm = Open(New frmDoors(0))
+        DoorFill = DoorDialog("Entrance", 1)
+        AddDoor(frm)
+        DoorFill = DoorDialog("Garage", 1)
+        AddDoor(frm)
+        Dim rowOf = Function(name As String) frm.dgvDoors.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells(frm.colName.Index).Value.Equals(name)).Cells(frm.colName.Index)
+
+        frm.dgvDoors.CurrentCell = rowOf("Garage")
+        frm.dgvDoors.CurrentCell = rowOf("Entrance")
+        Assert.Equal("Entrance", frm.txtName.Text)
+        frm.btnDeleteDoor.PerformClick()
+        Assert.Equal("Garage", frm.txtName.Text)
+        frm.txtName.Text = "Garage door"
+        frm.btnSave.PerformClick()
+
+        Assert.Equal({"Garage door"}, SavedDoors().Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Name"))))
+        Assert.Equal({$"{Key_Manager.My.Resources.DeleteX} Entrance"}, MsgBoxTexts)
+    End Sub
+
+    <Fact>
     Public Sub RoomIsAddedOnAFloorMadeFromTheRoomDialog()
         StartMsgBoxCatcher()
         OpenNewSite("HwRoom")
@@ -274,7 +297,11 @@ Public Class HardwareTests
     Public Sub DoorGroupIsAddedRenamedAndDeleted()
         StartMsgBoxCatcher()
         OpenNewSite("HwGroups")
+        DoorFill = DoorDialog("Entrance", 1)
+        AddDoor(Open(New frmDoors(0)))
         Dim frm = Open(New frmDoorGroups)
+        ' The first group, Default, is entered as the form opens.
+        Assert.Equal(1, frm.dgvDoors.RowCount)
         Answers.Enqueue("Staff")
         Answers.Enqueue("Staff rooms")
 
@@ -313,6 +340,9 @@ Public Class HardwareTests
         StartMsgBoxCatcher()
         OpenNewSite("HwFloors")
         Dim frm = Open(New frmFloors)
+        ' As wide as in the main window, the two lists stand side by side.
+        frm.Width = 1200
+        Assert.True(frm.dgvRooms.Left >= frm.dgvFloors.Right)
         FloorName = "Ground floor"
 
         frm.btnAdd.PerformClick()

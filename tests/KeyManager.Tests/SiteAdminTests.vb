@@ -257,6 +257,27 @@ Public Class SiteAdminTests
     End Sub
 
 
+    <Fact>
+    Public Sub OperatorsOpensOnTheAdministratorWhosePasswordCanBeChanged()
+        StartMsgBoxCatcher()
+        Dim m As MDI_Main = OpenAccessSite("OperatorsFirst")
+        Dim shown As String = Nothing
+        Fill(Of frmOperators)(Sub(d)
+                                  shown = d.txtName.Text
+                                  d.btnChangePassword.PerformClick()
+                                  d.btnExit.PerformClick()
+                              End Sub)
+        Fill(Of frmChangePassword)(Sub(d)
+                                       d.txtPasswordNew.Text = "pw9"
+                                       d.txtPasswordConfirm.Text = "pw9"
+                                       DirectCast(d.Controls.Find("btnSave", True)(0), Button).PerformClick()
+                                   End Sub)
+        Run(Sub() m.mnuOperators.PerformClick())
+
+        Assert.Equal("Administrator", shown)
+        Assert.Equal("pw9", fnSet_DA_Operators("SELECT * FROM Operators").Rows.Find(1)("Lozinka"))
+    End Sub
+
     ''' <summary>A control of the dialog that its Designer keeps private.</summary>
     Private Function Part(Of T As Control)(d As Form, name As String) As T
         Return DirectCast(d.Controls.Find(name, True)(0), T)

@@ -108,6 +108,20 @@ Public Class UsersTests
     End Sub
 
     <Fact>
+    Public Sub UsersOpensOnTheFirstUserWithItsCards()
+        StartMsgBoxCatcher()
+        OpenUsers("UsersFirst", "04A1B2C3D4E5F6")
+        AddAliceWithCards("04A1B2C3D4E5F6")
+        frm.Close()
+
+        frm = New frmUsers
+        frm.Show()
+
+        Assert.Equal("Alice", frm.txtName.Text)
+        Assert.Equal(1, frm.dgvCards.RowCount)
+    End Sub
+
+    <Fact>
     Public Sub UserWithoutANameIsNotAdded()
         StartMsgBoxCatcher()
         OpenUsers("UsersNoName", "04112233445566")
