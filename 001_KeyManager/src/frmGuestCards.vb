@@ -181,7 +181,7 @@ Public Class frmGuestCards
 
             ' A negative count means the end is before the start. A count equal to GuestMaxDays is
             ' still accepted.
-            Dim issueDays As Long = DateDiff(DateInterval.Day, dtpDateFrom.Value, dtpDateTo.Value, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
+            Dim issueDays As Long = DateDiff(DateInterval.Day, dtpDateFrom.Value.Date, dtpDateTo.Value.Date, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
             If issueDays < 0 Then
                 MessageBox.Show(My.Resources.StartIsAfterEnd, btnIssueCard.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Exit Sub

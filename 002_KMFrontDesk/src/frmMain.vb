@@ -409,10 +409,11 @@ Public Class frmMain
             If Not EnableFromDate Then
                 dtpDateFrom.Value = Now.Date
             End If
-            ' DateDiff with DateInterval.Day counts calendar-day boundaries and ignores the time.
-            ' An end on the same day gives 0 and is allowed. A negative count means the end is
-            ' before the start. Anything above GuestMaxDays is refused.
-            Dim rzlikaDeni As Long = DateAndTime.DateDiff(DateInterval.Day, dtpDateFrom.Value, dtpDateTo.Value)
+            ' DateDiff with DateInterval.Day counts whole 24-hour spans, so the dates alone are
+            ' compared, as in the day count beside them. An end on the same day gives 0 and is
+            ' allowed. A negative count means the end is before the start. Anything above
+            ' GuestMaxDays is refused.
+            Dim rzlikaDeni As Long = DateAndTime.DateDiff(DateInterval.Day, dtpDateFrom.Value.Date, dtpDateTo.Value.Date)
             If rzlikaDeni < 0 Then
                 MessageBox.Show(My.Resources.StartIsAfterEnd, btnIssueCard.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Exit Sub

@@ -189,6 +189,8 @@ Module modDesktopReaderFunctions
                         End If
                     Next
                 End If
+                ' The card's own door groups, such as the optional ones of a guest card.
+                If rowCard("DoorGroups").ToString.Length > 0 Then ExitPathGroups.AddRange(Array.ConvertAll(Split(rowCard("DoorGroups").ToString, ","), Function(x) CByte(x)))
                 'Set bit for activated blacklist
                 If Blacklist Then AccessBlock(&HF) = &H1F
                 'Remove duplicate egress groups
@@ -288,7 +290,7 @@ Module modDesktopReaderFunctions
 
                 'Create a list of doors, and fill in areas, struture and area reader blocks.
                 Dim ExitAreas As New List(Of Integer)
-                ' Unlike the XPR data, the UZ areas also include the card's own DoorGroups.
+                ' As in the XPR data, the UZ areas include the card's own DoorGroups.
                 If rowCard("DoorGroups").ToString.Length > 0 Then
                     Dim arrayIDs() As Integer = Array.ConvertAll(Split(rowCard("DoorGroups").ToString, ","), Function(x) CInt(x))
                     ExitAreas.AddRange(arrayIDs)

@@ -115,6 +115,21 @@ Public Class FrontDeskTests
     End Sub
 
     <Fact>
+    Public Sub StayEndingTheDayBeforeItStartsIsRefused()
+        StartMsgBoxCatcher()
+        Dim main As frmMain = OpenSite(CardA)
+        main.txtDescription.Text = "Guest Smith"
+        ' Less than 24 hours before the start, but on the day before.
+        main.dtpDateTo.Value = Today.AddDays(-1).AddHours(23)
+        main.btnIssueCard.PerformClick()
+
+        Assert.Equal({KM_Front_Desk.My.Resources.StartIsAfterEnd}, MsgBoxTexts)
+        modDatabase.fnSet_DA_Cards()
+        Assert.Equal("Unissued guest card", modDatabase.gdtCards.Rows.Find(CardA)("Detail1"))
+        main.Close()
+    End Sub
+
+    <Fact>
     Public Sub OptionalDoorGroupMovedToAllowedGoesOnTheCard()
         StartMsgBoxCatcher()
         Dim main As frmMain = OpenSite(CardA)

@@ -59,6 +59,18 @@ Public Class ReaderTests
     End Sub
 
     <Fact>
+    Public Sub CardOpensTheDoorsOfItsOptionalDoorGroup()
+        modDatabase.gdtDoors.Rows.Add(&HFF0103, "Pool door", 1, "", 2, 0)
+        CardRow("DoorGroups") = "2"
+        Assert.True(modDesktopReaderFunctions.WriteUserCard(CardRow, "00000000000000"))
+
+        DetailsCloser.Start()
+        modReadCardData.ReadCardData()
+
+        Assert.Contains($"Pool door  ({&HFF0103})", CardDetailsText)
+    End Sub
+
+    <Fact>
     Public Sub CardOfAnotherSiteIsNotWritten()
         ' Another site has given the card's first sector its own key.
         Dim blank As Byte() = {&HFF, &HFF, &HFF, &HFF, &HFF, &HFF}

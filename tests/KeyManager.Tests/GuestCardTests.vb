@@ -218,11 +218,14 @@ Public Class GuestCardTests
         frm.btnIssueCard.PerformClick()
         frm.dtpDateTo.Value = Today.AddDays(-1)
         frm.btnIssueCard.PerformClick()
+        ' An end the day before, less than 24 hours before the start, is still a day before it.
+        frm.dtpDateTo.Value = Today.AddDays(-1).AddHours(23)
+        frm.btnIssueCard.PerformClick()
         ' A card whose stay ended yesterday is not replaced.
         gdtCards.Rows.Find("04D1D2D3D4D5D6")("ValidEnd") = Today.AddDays(-1).AddHours(12)
         Shown(Of frmReplaceGuestCard)().btnReplaceCard.PerformClick()
 
-        Assert.Equal({$"{Key_Manager.My.Resources.ValidityOverMaxDays} (30).", Key_Manager.My.Resources.StartIsAfterEnd, Key_Manager.My.Resources.CardAlreadyExpired}, MsgBoxTexts)
+        Assert.Equal({$"{Key_Manager.My.Resources.ValidityOverMaxDays} (30).", Key_Manager.My.Resources.StartIsAfterEnd, Key_Manager.My.Resources.StartIsAfterEnd, Key_Manager.My.Resources.CardAlreadyExpired}, MsgBoxTexts)
         Assert.Equal(Key_Manager.My.Resources.UnissuedGuestCard, HotelSite.StoredCard("04D1D2D3D4D5D6")("Detail1"))
     End Sub
 
