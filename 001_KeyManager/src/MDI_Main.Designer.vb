@@ -71,6 +71,7 @@ Partial Class MDI_Main
         Me.mnuUsersListReport = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuCards = New System.Windows.Forms.ToolStripMenuItem()
         Me.btnHelp = New System.Windows.Forms.ToolStripDropDownButton()
+        Me.btnLanguage = New System.Windows.Forms.ToolStripDropDownButton()
         Me.mnuManual = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuUpdate = New System.Windows.Forms.ToolStripMenuItem()
         Me.StatusStripMain = New System.Windows.Forms.StatusStrip()
@@ -82,7 +83,7 @@ Partial Class MDI_Main
         'ToolStripMain
         '
         Me.ToolStripMain.ImageScalingSize = New System.Drawing.Size(32, 32)
-        Me.ToolStripMain.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.BtnOpenSite, Me.BtnCloseSite, Me.btnNewSite, Me.BtnDeleteSite, Me.BtnDatabaseSetup, Me.btnSite, Me.btnRepository, Me.btnHardware, Me.btnAccessAdmin, Me.btnUsersToolbar, Me.btnGuests, Me.btnTools, Me.btnReports, Me.btnHelp})
+        Me.ToolStripMain.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.BtnOpenSite, Me.BtnCloseSite, Me.btnNewSite, Me.BtnDeleteSite, Me.BtnDatabaseSetup, Me.btnSite, Me.btnRepository, Me.btnHardware, Me.btnAccessAdmin, Me.btnUsersToolbar, Me.btnGuests, Me.btnTools, Me.btnReports, Me.btnLanguage, Me.btnHelp})
         Me.ToolStripMain.Location = New System.Drawing.Point(0, 0)
         Me.ToolStripMain.Name = "ToolStripMain"
         Me.ToolStripMain.Size = New System.Drawing.Size(1184, 55)
@@ -302,6 +303,13 @@ Partial Class MDI_Main
         Me.btnHelp.Name = "btnHelp"
         Me.btnHelp.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
         '
+        'btnLanguage
+        '
+        Me.btnLanguage.Alignment = System.Windows.Forms.ToolStripItemAlignment.Right
+        Me.btnLanguage.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.btnLanguage.Name = "btnLanguage"
+        Me.btnLanguage.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
+        '
         'mnuManual
         '
         Me.mnuManual.Name = "mnuManual"
@@ -391,6 +399,7 @@ Partial Class MDI_Main
     Friend WithEvents mnuUsersListReport As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuCards As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents btnHelp As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents btnLanguage As System.Windows.Forms.ToolStripDropDownButton
     Friend WithEvents mnuManual As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuUpdate As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents StatusStripMain As System.Windows.Forms.StatusStrip

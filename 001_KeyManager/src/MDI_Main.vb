@@ -121,6 +121,23 @@ Public Class MDI_Main
         SetItem(btnHelp, My.Resources.Help, My.Resources.imgHelp)
         SetItem(mnuManual, My.Resources.Manual, My.Resources.imgInfo24)
         SetItem(mnuUpdate, My.Resources.ChecksoftwareUpdate, My.Resources.imgUpdateSoftware)
+
+        ' The saved language and the ones to choose from, with their flags, as the front desk has them.
+        Dim current As KeyValuePair(Of String, String) = Languages.Find(Function(x) x.Value = KeyManagerSettings.Language)
+        SetItem(btnLanguage, current.Key, DirectCast(My.Resources.ResourceManager.GetObject("img" & current.Value), Image))
+        For Each language In Languages
+            btnLanguage.DropDownItems.Add(language.Key, DirectCast(My.Resources.ResourceManager.GetObject("img" & language.Value), Image), AddressOf mnuLanguage_Click)
+        Next
+    End Sub
+
+    Private Sub mnuLanguage_Click(sender As Object, e As EventArgs)
+        Dim newlang As KeyValuePair(Of String, String) = Languages.Find(Function(x) x.Key = DirectCast(sender, ToolStripMenuItem).Text)
+        SetItem(btnLanguage, newlang.Key, DirectCast(My.Resources.ResourceManager.GetObject("img" & newlang.Value), Image))
+        ' Stored with the settings when the window closes; the program's texts follow at the next start.
+        KeyManagerSettings.Language = newlang.Value
+        My.Application.ChangeUICulture(KeyManagerSettings.Language)
+
+        MsgBox(My.Resources.RestartApp)
     End Sub
 
     Private Shared Sub SetItem(item As ToolStripItem, text As String, img As Image)

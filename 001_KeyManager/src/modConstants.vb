@@ -4,6 +4,16 @@ Module modConstants
   ''' </summary>
   Friend ReadOnly FFPasswordBytes As Byte() = {&HFF, &HFF, &HFF, &HFF, &HFF, &HFF}
   Friend ReadOnly SettingsFile As String = String.Format("{0}\KM.bmp", My.Application.Info.DirectoryPath)
+  Friend Languages As New List(Of KeyValuePair(Of String, String))(New KeyValuePair(Of String, String)() _
+     {New KeyValuePair(Of String, String)("English", "en"),
+      New KeyValuePair(Of String, String)("Italiano", "it"),
+      New KeyValuePair(Of String, String)("Español", "es"),
+      New KeyValuePair(Of String, String)("Nederlands", "nl"),
+      New KeyValuePair(Of String, String)("Français", "fr"),
+      New KeyValuePair(Of String, String)("Deutsch", "de"),
+      New KeyValuePair(Of String, String)("Português", "pt"),
+      New KeyValuePair(Of String, String)("Český", "cs")}
+  )
   ''' <summary>
   ''' Sunday is index 0 here but 6 in WeekdaysListUZ. Holiday is 7 in both, so the same index can
   ''' mean a different day in each list.
