@@ -42,6 +42,15 @@ Public Class SiteAdminTests
                                 End Sub)
     End Sub
 
+    ''' <summary>The password dialog: the same new password twice, Save.</summary>
+    Private Sub FillPassword(password As String)
+        Fill(Of frmChangePassword)(Sub(d)
+                                       d.txtPasswordNew.Text = password
+                                       d.txtPasswordConfirm.Text = password
+                                       Part(Of Button)(d, "btnSave").PerformClick()
+                                   End Sub)
+    End Sub
+
     Private Sub FillLogin(Optional site As String = "", Optional login As String = "admin", Optional password As String = "admin")
         Fill(Of frmLogin)(Sub(d)
                               d.comboSite.Text = site
@@ -231,11 +240,7 @@ Public Class SiteAdminTests
                                  d.CheckReports.Checked = True
                                  d.btnSave.PerformClick()
                              End Sub)
-        Fill(Of frmChangePassword)(Sub(d)
-                                       d.txtPasswordNew.Text = "pw2"
-                                       d.txtPasswordConfirm.Text = "pw2"
-                                       DirectCast(d.Controls.Find("btnSave", True)(0), Button).PerformClick()
-                                   End Sub)
+        FillPassword("pw2")
         Run(Sub() m.mnuOperators.PerformClick())
         Assert.Equal({Key_Manager.My.Resources.NameExists}, MsgBoxTexts)
         Dim saved As DataRow = fnSet_DA_Operators("SELECT * FROM Operators").Rows.Find(2)
@@ -267,11 +272,7 @@ Public Class SiteAdminTests
                                   d.btnChangePassword.PerformClick()
                                   d.btnExit.PerformClick()
                               End Sub)
-        Fill(Of frmChangePassword)(Sub(d)
-                                       d.txtPasswordNew.Text = "pw9"
-                                       d.txtPasswordConfirm.Text = "pw9"
-                                       DirectCast(d.Controls.Find("btnSave", True)(0), Button).PerformClick()
-                                   End Sub)
+        FillPassword("pw9")
         Run(Sub() m.mnuOperators.PerformClick())
 
         Assert.Equal("Administrator", shown)
