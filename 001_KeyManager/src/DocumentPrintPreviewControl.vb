@@ -30,13 +30,14 @@ Friend Class DocumentPrintPreviewControl
             printer.OnStartPrint(document, e)
         End Sub
 
-        ''' <summary>A 300 dpi image of the page, drawn on in hundredths of an inch as a printer page is.</summary>
+        ''' <summary>An image of the page at three pixels to a hundredth of an inch, drawn on in hundredths of an inch as a
+        ''' printer page is: its resolution is the page's hundred units an inch (so fonts keep their size) scaled three times.</summary>
         Public Overrides Function OnStartPage(document As Printing.PrintDocument, e As Printing.PrintPageEventArgs) As Graphics
             printerPage = printer.OnStartPage(document, e)
             page = New Bitmap(e.PageBounds.Width * 3, e.PageBounds.Height * 3)
-            page.SetResolution(300, 300)
+            page.SetResolution(100, 100)
             Dim g As Graphics = Graphics.FromImage(page)
-            g.PageUnit = GraphicsUnit.Display
+            g.ScaleTransform(3, 3)
             Return g
         End Function
 

@@ -1,4 +1,5 @@
-' Card design: a design with each kind of item is saved through the form's own code and opened again.
+' Card design: a design with each kind of item is saved through the form's own code and opened again,
+' and a saved design prints at the size its preview shows.
 Public Class DesignTests
 
     Private Shared Function CallPrivate(frm As frmCardDesign, name As String, ParamArray args() As Object) As Object
@@ -43,6 +44,35 @@ Public Class DesignTests
             Assert.Equal(Color.LightBlue.ToArgb(), frm.spanelFront.BackColor.ToArgb())
         End Using
         Assert.Empty(MsgBoxTexts)
+    End Sub
+
+    <Fact>
+    Public Sub PrintedCardHasThePreviewSize()
+        StartMsgBoxCatcher()
+        Dim designs As String = Path.Combine(Path.GetDirectoryName(GetType(frmCardPrint).Assembly.Location), "Card designs")
+        Directory.CreateDirectory(designs)
+        Using frm As New frmCardDesign
+            frm.Show()
+            frm.spanelFront.BackColor = Color.LightBlue
+            Assert.True(CBool(CallPrivate(frm, "fnSaveProject", Path.Combine(designs, "DesignTests print.idcard"))))
+        End Using
+        KeyManagerSettings.CardPrintProject = "DesignTests print"
+        Dim printed As New Printing.PreviewPrintController
+        Using frm As New frmCardPrint(Nothing, "", Nothing)
+            frm.PrintDocument1.PrintController = printed
+            frm.Show()
+            frm.Refresh()
+            Application.DoEvents()
+            frm.btnPrint.PerformClick()
+        End Using
+        ' The card's background (86 x 55.5 mm) on a page of hundredths of an inch.
+        Dim page As Bitmap = CType(printed.GetPreviewPageInfo().Single.Image, Bitmap)
+        Dim blue = (From x In Enumerable.Range(0, page.Width) From y In Enumerable.Range(0, page.Height)
+                    Let c = page.GetPixel(x, y) Where c.R < 200 AndAlso c.B > 200 Select New Point(x, y)).ToList()
+        Dim sides = {blue.Max(Function(p) p.X) - blue.Min(Function(p) p.X) + 1, blue.Max(Function(p) p.Y) - blue.Min(Function(p) p.Y) + 1}
+        Assert.InRange(sides.Max, 335, 342)
+        Assert.InRange(sides.Min, 215, 222)
+        Assert.Empty(MsgBoxTexts.Skip(1))
     End Sub
 
 End Class
