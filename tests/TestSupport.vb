@@ -29,4 +29,16 @@ Public Module TestSupport
         Next
     End Sub
 
+    ''' <summary>The test runner runs a shadow copy of the program, away from the OEM files built beside
+    ''' the tests: they are copied into the program's folder once.</summary>
+    Public Sub CopyOemFiles(programFolder As String)
+        Dim oem As String = Path.Combine(programFolder, "OEM")
+        If Not Directory.Exists(oem) Then
+            Directory.CreateDirectory(oem)
+            For Each f As String In Directory.GetFiles(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "OEM"))
+                File.Copy(f, Path.Combine(oem, Path.GetFileName(f)))
+            Next
+        End If
+    End Sub
+
 End Module

@@ -19,14 +19,7 @@ Public Class FrontDeskTests
         KMFrontDeskSettings.DBIsAccess = True
         ' The settings file's presence skips the first-start database setup.
         modKeyManagerSettings.SaveSettings()
-        ' The test runner runs a shadow copy of the program, away from the OEM files built beside it.
-        Dim oem As String = Path.Combine(KM_Front_Desk.My.Application.Info.DirectoryPath, "OEM")
-        If Not Directory.Exists(oem) Then
-            Directory.CreateDirectory(oem)
-            For Each f As String In Directory.GetFiles(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "OEM"))
-                File.Copy(f, Path.Combine(oem, Path.GetFileName(f)))
-            Next
-        End If
+        CopyOemFiles(KM_Front_Desk.My.Application.Info.DirectoryPath)
 
         Directory.CreateDirectory(Path.GetDirectoryName(SiteFile))
         Using db As New SqliteConnection($"Data Source={SiteFile};Pooling=False")

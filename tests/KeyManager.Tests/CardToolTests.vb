@@ -61,13 +61,7 @@ Public Class CardToolTests
     ''' <summary>A new site with a door of each lock family, opened in the main window, and a card on the reader.</summary>
     Private Sub OpenSite(site As String, card As String)
         KeyManagerSettings.DBIsAccess = True
-        Dim oem As String = Path.Combine(Key_Manager.My.Application.Info.DirectoryPath, "OEM")
-        If Not Directory.Exists(oem) Then
-            Directory.CreateDirectory(oem)
-            For Each f As String In Directory.GetFiles(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "OEM"))
-                File.Copy(f, Path.Combine(oem, Path.GetFileName(f)))
-            Next
-        End If
+        CopyOemFiles(Key_Manager.My.Application.Info.DirectoryPath)
         Directory.CreateDirectory(Path.Combine(Key_Manager.My.Application.Info.DirectoryPath, "Database"))
         File.Delete(Path.Combine(Key_Manager.My.Application.Info.DirectoryPath, "Database", site & ".accdb"))
         SiteName = site

@@ -36,14 +36,7 @@ Friend Module HotelSite
     ''' </summary>
     Friend Sub Open(site As String, card As String)
         KeyManagerSettings.DBIsAccess = True
-        ' The test runner runs a shadow copy of the program, away from the OEM files built beside it.
-        Dim oem As String = Path.Combine(Key_Manager.My.Application.Info.DirectoryPath, "OEM")
-        If Not Directory.Exists(oem) Then
-            Directory.CreateDirectory(oem)
-            For Each f As String In Directory.GetFiles(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "OEM"))
-                File.Copy(f, Path.Combine(oem, Path.GetFileName(f)))
-            Next
-        End If
+        CopyOemFiles(Key_Manager.My.Application.Info.DirectoryPath)
         Dim folder = Path.Combine(Key_Manager.My.Application.Info.DirectoryPath, "Database")
         Directory.CreateDirectory(folder)
         File.Delete(Path.Combine(folder, site & ".accdb"))

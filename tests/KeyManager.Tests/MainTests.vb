@@ -42,14 +42,7 @@ Public Class MainTests
 
     Private Function NewSite(site As String, hotel As Boolean) As MDI_Main
         KeyManagerSettings.DBIsAccess = True
-        ' The test runner runs a shadow copy of the program, away from the OEM files built beside it.
-        Dim oem As String = Path.Combine(Key_Manager.My.Application.Info.DirectoryPath, "OEM")
-        If Not Directory.Exists(oem) Then
-            Directory.CreateDirectory(oem)
-            For Each f As String In Directory.GetFiles(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "OEM"))
-                File.Copy(f, Path.Combine(oem, Path.GetFileName(f)))
-            Next
-        End If
+        CopyOemFiles(Key_Manager.My.Application.Info.DirectoryPath)
         Dim main As MDI_Main = Key_Manager.My.Forms.MDI_Main
         Directory.CreateDirectory(Path.Combine(Key_Manager.My.Application.Info.DirectoryPath, "Database"))
         File.Delete(Path.Combine(Key_Manager.My.Application.Info.DirectoryPath, "Database", site & ".accdb"))

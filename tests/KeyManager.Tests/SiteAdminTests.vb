@@ -62,13 +62,7 @@ Public Class SiteAdminTests
 
     ''' <summary>The main window, with the OEM files the test runner's shadow copy lacks.</summary>
     Private Function Main() As MDI_Main
-        Dim oem As String = Path.Combine(Folder, "OEM")
-        If Not Directory.Exists(oem) Then
-            Directory.CreateDirectory(oem)
-            For Each f As String In Directory.GetFiles(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "OEM"))
-                File.Copy(f, Path.Combine(oem, Path.GetFileName(f)))
-            Next
-        End If
+        CopyOemFiles(Folder)
         Directory.CreateDirectory(Path.Combine(Folder, "Database"))
         Return Key_Manager.My.Forms.MDI_Main
     End Function
