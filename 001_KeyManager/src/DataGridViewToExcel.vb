@@ -88,6 +88,7 @@ Public Class DataGridViewToExcel
             ' Row 1 holds the headers, so data starts at row 2.
             Dim rowCounter As UInteger = 2
             For Each row As DataGridViewRow In dgv.Rows
+                If row.IsNewRow Then Continue For
                 For Each cell As DataGridViewCell In row.Cells
                     'skip the hidden columns
                     If Not HiddenColumnDisplayIndex.Contains(Source.Columns(cell.ColumnIndex).DisplayIndex) Then
@@ -121,6 +122,12 @@ Public Class DataGridViewToExcel
             SpreadSheet.Close()
 
         Catch ex As Exception
+            If SpreadSheet IsNot Nothing Then
+                Try
+                    SpreadSheet.Dispose()
+                Catch
+                End Try
+            End If
             ' Only the message of the original exception is carried into the new one.
             Throw New Exception(ex.Message)
         End Try
