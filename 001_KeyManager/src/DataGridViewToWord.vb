@@ -82,11 +82,12 @@ Partial Public Class DataGridViewToWord
             }, New InsideVerticalBorder() With {
                 .Val = BorderValues.Single,
                 .Size = 1
-            }, New TableWidth() With {
-                .Width = "100%"
             })
 
-        Dim tableProperties As TableProperties = New TableProperties(borders)
+        Dim tableProperties As TableProperties = New TableProperties(New TableWidth() With {
+                .Width = "100%",
+                .Type = TableWidthUnitValues.Pct
+            }, borders)
         table.AppendChild(tableProperties)
 
         Dim lo As New Dictionary(Of Integer, Integer)()
@@ -121,6 +122,7 @@ Partial Public Class DataGridViewToWord
 
         ' Insert the data
         For Each row As DataGridViewRow In Source.Rows
+            If row.IsNewRow Then Continue For
             Dim tr As TableRow = New TableRow()
             For Each colm As Integer In newDic.Keys
                 Dim tc As TableCell = New TableCell()
@@ -131,10 +133,10 @@ Partial Public Class DataGridViewToWord
                     ' value is written through ToString.
                     If row.Cells(colm).ValueType Is GetType(Byte()) Then
                         tc.Append(New TableCellProperties(New TableCellWidth()))
-                        tc.Append(New Paragraph(InsertAPicture(CType(row.Cells(colm).Value, Byte())), New ParagraphProperties(
+                        tc.Append(New Paragraph(New ParagraphProperties(
                             New Justification() With {
                             .Val = JustificationValues.Center
-                            }))) ' Add image
+                            }), InsertAPicture(CType(row.Cells(colm).Value, Byte())))) ' Add image
                     Else
                         tc.Append(New Paragraph(
                         New Run(
@@ -168,7 +170,9 @@ Partial Public Class DataGridViewToWord
             imagePart.FeedData(ms)
         End Using
         ' The relationship id links the picture run to the image part just added.
-        Return GenerateRun(mainPart.GetIdOfPart(imagePart), img)
+        Using img
+            Return GenerateRun(mainPart.GetIdOfPart(imagePart), img)
+        End Using
     End Function
 
     Private Function GenerateRun(relationshipId As String, img As System.Drawing.Image) As Run
@@ -185,7 +189,7 @@ Partial Public Class DataGridViewToWord
                 .Cy = CLng(img.Height * 9525)
             }
         Dim docProp = New DocumentFormat.OpenXml.Drawing.Wordprocessing.DocProperties() With {
-                .Id = 1UI,
+                .Id = CUInt(Document.MainDocumentPart.ImageParts.Count()),
                 .Name = relationshipId
             }
         Dim list = New F.GraphicFrameLocks() With {
