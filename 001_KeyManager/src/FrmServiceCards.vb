@@ -501,16 +501,16 @@ Public Class frmServiceCards
     End Sub
 
     Public Sub fillDoorGroupsGrid(ByRef rowCardX As DataRow)
-        Dim arrGroupsID() As Integer
+        Dim arrGroupsID() As Integer = {}
 
-        ' An empty DoorGroups value leaves every SelectedX flag as it was.
+        ' An empty DoorGroups value clears every SelectedX flag.
         If rowCardX.Item("DoorGroups").ToString.Length > 0 Then
             arrGroupsID = Array.ConvertAll(Split(rowCardX.Item("DoorGroups").ToString, ","), Function(x) CInt(x))
-
-            For Each rowGroup As DataRow In dtDoorGroups.Rows
-                rowGroup.Item("SelectedX") = arrGroupsID.Contains(CInt(rowGroup.Item("RedBr")))
-            Next
         End If
+
+        For Each rowGroup As DataRow In dtDoorGroups.Rows
+            rowGroup.Item("SelectedX") = arrGroupsID.Contains(CInt(rowGroup.Item("RedBr")))
+        Next
     End Sub
 
     Public Sub fillDoorGroupRow(ByRef rowCardX As DataRow)
@@ -576,7 +576,7 @@ Public Class frmServiceCards
 
             If Not fnDatabaseUpdate(dtCards, gACC_DA_Cards, gSQL_DA_Cards) Then Return False
 
-            intNextRow = dgvCards.RowCount - 1
+            intNextRow = dgvCards.Rows.Cast(Of DataGridViewRow).First(Function(r) TypeOf r.DataBoundItem Is DataRowView AndAlso CType(r.DataBoundItem, DataRowView).Row Is row).Index
             ' Moving the current cell raises RowEnter, which loads that row into the details.
             dgvCards.CurrentCell = dgvCards(0, intNextRow)
 
@@ -633,7 +633,7 @@ Public Class frmServiceCards
                 Case 0
                     ' Room lists are only built for access type 0. Other types keep the empty
                     ' value set above.
-                    For Each rowDoor As DataRow In dtDoors.Select("(DoorType = 1) AND (SelectedX = TRUE)")
+                    For Each rowDoor As DataRow In dtDoors.Select("(DoorType = 1) AND (SelectedX = TRUE) AND (DeviceModel IN (6,7,8))")
                         listGuestRooms.Add(CInt(rowDoor.Item("RedBr")))
                     Next
 

@@ -57,6 +57,12 @@ Public Class ServiceCardTests
         Assert.Contains($"{gdtUZCardFunction.Rows.Find(3)("UZCardFunction")}", text)
         Assert.Contains("2 - Pool", text)
         Assert.Contains("Room 102 - 5", text)
+
+        ' The next card starts without the groups of the card shown before it.
+        AddCard("desfire:04E1E2E3E4E5E6")
+        frm.txtDescription.Text = "Porter"
+        frm.btnWriteCard.PerformClick()
+        Assert.Equal("", HotelSite.StoredCard("04E1E2E3E4E5E6")("DoorGroups").ToString)
     End Sub
 
     <Fact>
