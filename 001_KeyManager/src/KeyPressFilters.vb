@@ -1,7 +1,7 @@
 Module KeyPressFilters
 
     Friend Function isNumericText(ByVal ASC_Code As Integer) As Boolean
-        If ((ASC_Code < Asc("0")) And (ASC_Code > Asc("9"))) Then
+        If (ASC_Code >= 32) AndAlso ((ASC_Code < Asc("0")) OrElse (ASC_Code > Asc("9"))) Then
             Return True
         Else
             Return False
