@@ -276,7 +276,7 @@ Public Class frmBlacklist
             Else
                 For Each Row As DataGridViewRow In dgvCards.Rows
                     If CBool(Row.Cells(ColBlacklisted.Index).Value) Then
-                        If CDate(Row.Cells(colValidTo.Index).Value) > Now.AddDays(-1) AndAlso Row.Cells(colUZID.Index).Value IsNot Nothing Then
+                        If CDate(Row.Cells(colValidTo.Index).Value) > Now.AddDays(-1) AndAlso Row.Cells(colUZID.Index).Value IsNot Nothing AndAlso Not IsDBNull(Row.Cells(colUZID.Index).Value) Then
                             Dim UZID As UInt32 = CUInt(Row.Cells(colUZID.Index).Value)
                             ' IDs above 16383 are dropped, and a repeated UZID is written once.
                             ' Because of this, the written count can be lower than the number of
