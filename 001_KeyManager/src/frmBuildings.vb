@@ -48,6 +48,10 @@ Public Class frmBuildings
         btnAdd.Enabled = Me.dgvBuildings.Rows.Count < 250
     End Sub
 
+    Private Sub dgvBuildings_RowsRemoved(sender As Object, e As DataGridViewRowsRemovedEventArgs) Handles dgvBuildings.RowsRemoved
+        btnAdd.Enabled = Me.dgvBuildings.Rows.Count < 250
+    End Sub
+
     Private Sub dgvBuildings_RowEnter(sender As Object, e As DataGridViewCellEventArgs) Handles dgvBuildings.RowEnter
         If e.RowIndex < 0 Then
             rowBuilding = Nothing
