@@ -59,6 +59,7 @@ Public Class frmCamera
             If (cameraControl.CameraCreated) Then
                 ' The mixer has to be on before the selection overlay can be shown.
                 cameraControl.MixerEnabled = True
+                RemoveHandler cameraControl.OutputVideoSizeChanged, AddressOf Camera_OutputVideoSizeChanged
                 AddHandler cameraControl.OutputVideoSizeChanged, AddressOf Camera_OutputVideoSizeChanged
                 UpdateCameraBitmap()
             End If
@@ -78,9 +79,13 @@ Public Class frmCamera
                         If (_w <= 0 OrElse _h <= 0) Then Return
                         ' Crop height comes from the width times 148/124, so the crop keeps the
                         ' passport frame's aspect ratio and the dragged bottom edge is ignored.
+                        ' A frame that would run past the bottom of the image is narrowed, keeping the ratio.
                         ' Example: left 0.25 to right 0.5 at 640 wide gives 160 px wide and
                         ' 160*148/124 = 190.97, which Fix cuts to 190 high.
-                        Dim _rect As New Rectangle(CInt(Fix(_MouseSelectionRect.left * _w)), CInt(Fix(_MouseSelectionRect.top * _h)), CInt(Fix((_MouseSelectionRect.right - _MouseSelectionRect.left) * _w)), CInt(Fix((_MouseSelectionRect.right - _MouseSelectionRect.left) * _w * 148 / 124)))
+                        Dim _top As Integer = CInt(Fix(_MouseSelectionRect.top * _h))
+                        Dim _width As Integer = CInt(Fix((_MouseSelectionRect.right - _MouseSelectionRect.left) * _w))
+                        If _top + CInt(Fix(_width * 148 / 124)) > _snapshot_bitmap.Height Then _width = CInt(Fix((_snapshot_bitmap.Height - _top) * 124 / 148))
+                        Dim _rect As New Rectangle(CInt(Fix(_MouseSelectionRect.left * _w)), _top, _width, CInt(Fix(_width * 148 / 124)))
                         Dim bmpCrop As Bitmap
                         bmpCrop = _snapshot_bitmap.Clone(_rect, _snapshot_bitmap.PixelFormat)
                         pictureBoxScreenshot.Image = bmpCrop
