@@ -141,7 +141,9 @@ Public Class frmCardPrint
                                 End Using
                             End If
                             If Not (rowDesign("BackgroundImage") Is Nothing OrElse IsDBNull(rowDesign("BackgroundImage"))) Then
-                                e.Graphics.DrawImage(fnImageFromBytes(CType(rowDesign("BackgroundImage"), Byte())), rectCardForeGround)
+                                Using imgBackground As Image = fnImageFromBytes(CType(rowDesign("BackgroundImage"), Byte()))
+                                    e.Graphics.DrawImage(imgBackground, rectCardForeGround)
+                                End Using
                             End If
                         Case ControlTypes.DataLabel
                             StringToPrint = ""
@@ -251,7 +253,7 @@ Public Class frmCardPrint
                                         Height = imgFoto.Height
                                     End If
                                     Dim agleden As New Rectangle(rectControl.Left + (rectControl.Width - Width) / 2, rectControl.Top + (rectControl.Height - Height) / 2, Width, Height)
-                                    e.Graphics.DrawImage(fnImageFromBytes(CType(rowUser("Foto"), Byte())), agleden)
+                                    e.Graphics.DrawImage(imgFoto, agleden)
                                 End Using
                             End If
 
@@ -266,7 +268,9 @@ Public Class frmCardPrint
                             End If
 
                             If Not (rowDesign("BackgroundImage") Is Nothing OrElse IsDBNull(rowDesign("BackgroundImage"))) Then
-                                e.Graphics.DrawImage(fnImageFromBytes(CType(rowDesign("BackgroundImage"), Byte())), rectControl)
+                                Using imgPicture As Image = fnImageFromBytes(CType(rowDesign("BackgroundImage"), Byte()))
+                                    e.Graphics.DrawImage(imgPicture, rectControl)
+                                End Using
                             End If
 
                         Case ControlTypes.TextLabel
