@@ -248,9 +248,8 @@ Public Class frmCardTemplates
     End Sub
 
     Private Sub btnAllGroups_Click(sender As Object, e As EventArgs) Handles btnAllGroups.Click
-        ' This also marks rows with RedBr 0 or below. Neither grid shows those rows, but
-        ' fillDoorGroupRow still saves them.
-        For Each row As DataRow In dtDoorGroups.Rows
+        ' Only rows with RedBr above 0 are marked, because neither grid shows the others.
+        For Each row As DataRow In dtDoorGroups.Select("RedBr > 0")
             row("SelectedX") = True
         Next row
     End Sub
@@ -320,8 +319,9 @@ Public Class frmCardTemplates
         Try
             ' The dialog receives the same table instances that this form binds to, so rows it
             ' adds appear in this form's grids.
-            Dim frmCardTemplate As New frmCardTemplate(dtCardTemplates, dtTimeZones, dtDoorGroups, dtFloors, dtBuildings, haveXPRDoors)
-            frmCardTemplate.ShowDialog(Me)
+            Using frmCardTemplate As New frmCardTemplate(dtCardTemplates, dtTimeZones, dtDoorGroups, dtFloors, dtBuildings, haveXPRDoors)
+                frmCardTemplate.ShowDialog(Me)
+            End Using
         Catch ex As Exception
             MsgBox(System.Reflection.MethodInfo.GetCurrentMethod().Name & ", Exception: ," & ex.Message)
         End Try
@@ -419,13 +419,16 @@ Public Class frmCardTemplates
     End Sub
 
     Sub fillDoorGroupsGrid()
-        ' When the stored list is empty, the rows keep their current flags. Restore therefore
-        ' changes nothing for a template that has no groups.
+        ' When the stored list is empty, every row is unselected.
         If rowCardTemplate("DoorGroups").ToString.Length > 0 Then
             Dim b = Split(rowCardTemplate("DoorGroups").ToString, ",")
             Dim g As Integer() = Array.ConvertAll(b, Function(x) CInt(x))
             For Each row As DataRow In dtDoorGroups.Rows
                 row.Item("SelectedX") = g.Contains(CInt(row.Item("RedBr")))
+            Next
+        Else
+            For Each row As DataRow In dtDoorGroups.Rows
+                row.Item("SelectedX") = False
             Next
         End If
     End Sub
@@ -449,6 +452,10 @@ Public Class frmCardTemplates
             For Each row As DataRow In dtFloors.Rows
                 row.Item("SelectedX") = g.Contains(CInt(row.Item("RedBr")))
             Next
+        Else
+            For Each row As DataRow In dtFloors.Rows
+                row.Item("SelectedX") = False
+            Next
         End If
     End Sub
     'Buildings
@@ -458,6 +465,10 @@ Public Class frmCardTemplates
             Dim g As Integer() = Array.ConvertAll(b, Function(x) CInt(x))
             For Each row As DataRow In dtBuildings.Rows
                 row.Item("SelectedX") = g.Contains(CInt(row.Item("RedBr")))
+            Next
+        Else
+            For Each row As DataRow In dtBuildings.Rows
+                row.Item("SelectedX") = False
             Next
         End If
     End Sub
