@@ -74,12 +74,12 @@ Public Class frmCards
     Private Sub dgvUsersList_SortStringChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvUsersList.SortStringChanged
         ' The grid only builds the sort expression; the BindingSource applies it to the table's
         ' view.
-        bindingSource.Sort = dgvUsersList.SortString
+        If bindingSource IsNot Nothing Then bindingSource.Sort = dgvUsersList.SortString
     End Sub
 
     Private Sub dgvUsersList_FilterStringChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvUsersList.FilterStringChanged
         ' Same for filtering. An empty string clears the filter.
-        bindingSource.Filter = dgvUsersList.FilterString
+        If bindingSource IsNot Nothing Then bindingSource.Filter = dgvUsersList.FilterString
     End Sub
 
     Private Sub btnPDF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPDF.Click
@@ -92,9 +92,11 @@ Public Class frmCards
             sfd.FileName = String.Format("{0}_{1} {2:yyyy.MM.dd HH_mm_ss}", SiteName, Resources.Cards, Now)
             If sfd.ShowDialog = Windows.Forms.DialogResult.OK Then
                 Dim pdf As DataGridViewToPdf = createPdfDocument()
-                pdf.Save(sfd.FileName, False)
-                If MessageBox.Show(Resources.OpenPDFQuestion, Resources.PDFCreated, MessageBoxButtons.OKCancel) = System.Windows.Forms.DialogResult.OK Then
-                    Process.Start(sfd.FileName)
+                If pdf IsNot Nothing Then
+                    pdf.Save(sfd.FileName, False)
+                    If MessageBox.Show(Resources.OpenPDFQuestion, Resources.PDFCreated, MessageBoxButtons.OKCancel) = System.Windows.Forms.DialogResult.OK Then
+                        Process.Start(sfd.FileName)
+                    End If
                 End If
             End If
         Catch ex As Exception
@@ -113,7 +115,7 @@ Public Class frmCards
             sfd.Filter = "Excel Files|*.xlsx"
             sfd.FileName = String.Format("{0}_{1} {2:yyyy.MM.dd HH_mm_ss}", SiteName, Resources.Cards, Now)
             If sfd.ShowDialog = Windows.Forms.DialogResult.OK Then
-                Dim Excel As New DataGridViewToExcel(sfd.FileName, dgvUsersList, Resources.UserList)
+                Dim Excel As New DataGridViewToExcel(sfd.FileName, dgvUsersList, Resources.Cards)
                 If MessageBox.Show(Resources.OpenWorkbookQuestion, Resources.WorkbookCreated, MessageBoxButtons.OKCancel) = System.Windows.Forms.DialogResult.OK Then
                     Process.Start(sfd.FileName)
                 End If
@@ -129,12 +131,12 @@ Public Class frmCards
         Try
             Dim sfd As New SaveFileDialog
             sfd.Filter = "Word Files(*.docx)|*.docx"
-            sfd.FileName = String.Format("{0}_{1} {2:yyyy.MM.dd HH_mm_ss}", SiteName, Resources.UserList, Now)
+            sfd.FileName = String.Format("{0}_{1} {2:yyyy.MM.dd HH_mm_ss}", SiteName, Resources.Cards, Now)
             If sfd.ShowDialog = Windows.Forms.DialogResult.OK Then
                 Dim w As New DataGridViewToWord
                 w.FileName = sfd.FileName
                 w.Source = dgvUsersList
-                w.HeaderText = String.Format("{0}: {1}, {2}", Resources.Site, SiteName, Resources.UserList)
+                w.HeaderText = String.Format("{0}: {1}, {2}", Resources.Site, SiteName, Resources.Cards)
                 w.FooterText = String.Format("{0}: {1:HH:mm dd.MM.yyyy}", Resources.Printed, Now)
                 w.Create(Nothing, Nothing)
                 If MessageBox.Show(Resources.OpenWordQuestion, Resources.WordCreated, MessageBoxButtons.OKCancel) = System.Windows.Forms.DialogResult.OK Then
@@ -150,7 +152,7 @@ Public Class frmCards
     Private Sub btnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint.Click
         Try
             Dim pdf As DataGridViewToPdf = createPdfDocument()
-            pdf.Print()
+            If pdf IsNot Nothing Then pdf.Print()
         Catch ex As Exception
             MsgBox(System.Reflection.MethodBase.GetCurrentMethod.Name & ", Exception: ," & ex.Message)
         End Try
