@@ -57,6 +57,10 @@ Public Class frmCredit
             Dim bNewCredit() As Byte = BitConverter.GetBytes(CType(s, UInt16))
             Dim cid As modDesktopReaderFunctions.CardIDDetails = modDesktopReaderFunctions.GetCardID(False, True)
             If cid.IsCard = False Then Exit Sub
+            If cid.IDString <> lblID.Text Then
+                MsgBox(My.Resources.CardNoMatch)
+                Exit Sub
+            End If
             Select Case cid.MifareType
                 Case ConstantsUSB.MifareCards.Mifare4K, ConstantsUSB.MifareCards.Mifare4K_IDOnly
                     Dim RecKey() As Byte = modFunkcii.GetEncryptionKey(cid.IDBytes)
@@ -77,6 +81,9 @@ Public Class frmCredit
                             MsgBox($"{My.Resources.ErrorWritingBlock} {BlockToWork}/1{vbCrLf}{My.Resources.ResourceManager.GetString("USBError" & rt.ToString)}")
                             Exit Sub
                         End If
+                    Else
+                        MsgBox($"{My.Resources.CannotReadCard} {BlockToWork}/1{vbCrLf}{My.Resources.ResourceManager.GetString("USBError" & rdRez.ErrorCode.ToString)}")
+                        Exit Sub
                     End If
                 Case ConstantsUSB.MifareCards.Plus
                     Dim WriteRez As Integer = USBReader.DesfireWriteFile(modConstants.DesfireAPPID, 10, 16, bNewCredit, 1, HEP)
