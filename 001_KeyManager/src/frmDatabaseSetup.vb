@@ -167,8 +167,8 @@ Public Class frmDatabaseSetup
                 If frmSiteOptionsX.ShowDialog() = DialogResult.OK Then
                     ' The database is created first, then the login, then the tables, which
                     ' connect using the string built from the current fields.
-                    CreateSQLDatabase(chbUserInstance.Checked, CInt(txtSQL_ConnectTimeout.Text))
-                    CreateSQLLogin(chbUserInstance.Checked, CInt(txtSQL_ConnectTimeout.Text))
+                    CreateSQLDatabase(chbUserInstance.Checked, If(txtSQL_ConnectTimeout.Text = "", 0, CInt(txtSQL_ConnectTimeout.Text)))
+                    CreateSQLLogin(chbUserInstance.Checked, If(txtSQL_ConnectTimeout.Text = "", 0, CInt(txtSQL_ConnectTimeout.Text)))
 
                     CreateSQLTables(GetTestConnectionString(ComboBoxSQLEngine.SelectedIndex, If(txtSQL_ConnectTimeout.Text = "", 0, CInt(txtSQL_ConnectTimeout.Text)), chbUserInstance.Checked, CStr(txtSQL_Port.Text), CStr(txtSQL_IPAddress.Text), CInt(ComboBoxSecurity.SelectedValue), txtSQL_User.Text, txtSQL_Password.Text), frmSiteOptionsX.ComboSectors.SelectedIndex, frmSiteOptionsX.rbHotelMode.Checked, frmSiteOptionsX.txtSiteName.Text)
                     MsgBox(My.Resources.DatabaseCreatedInfo)
@@ -194,13 +194,14 @@ Public Class frmDatabaseSetup
         tlpMain.Enabled = False
         Cursor = Cursors.WaitCursor
 
-        Dim Conn As New SqlConnection() With {.ConnectionString = GetTestConnectionString(ComboBoxSQLEngine.SelectedIndex, If(txtSQL_ConnectTimeout.Text = "", 0, CInt(txtSQL_ConnectTimeout.Text)), chbUserInstance.Checked, CStr(txtSQL_Port.Text), CStr(txtSQL_IPAddress.Text), CInt(ComboBoxSecurity.SelectedValue), txtSQL_User.Text, txtSQL_Password.Text)}
+        Dim Conn As New SqlConnection()
 
         ' Reading the Version row checks that the Sistem table exists, not only that the server
         ' answers.
         Dim SQLCommand = "Select Value1 FROM Sistem WHERE Parameter = 'Version'"
 
         Try
+            Conn.ConnectionString = GetTestConnectionString(ComboBoxSQLEngine.SelectedIndex, If(txtSQL_ConnectTimeout.Text = "", 0, CInt(txtSQL_ConnectTimeout.Text)), chbUserInstance.Checked, CStr(txtSQL_Port.Text), CStr(txtSQL_IPAddress.Text), CInt(ComboBoxSecurity.SelectedValue), txtSQL_User.Text, txtSQL_Password.Text)
             Dim Adapter As SqlDataAdapter = New SqlDataAdapter(SQLCommand, Conn)
             Conn.Open()
             Dim table As DataTable = New DataTable()
@@ -212,10 +213,9 @@ Public Class frmDatabaseSetup
         Finally
             ' Closes the connection when an exception left it open.
             If Conn.State = ConnectionState.Open Then Conn.Close()
+            tlpMain.Enabled = True
+            Cursor = Cursors.Default
         End Try
-
-        tlpMain.Enabled = True
-        Cursor = Cursors.Default
     End Sub
 
 
