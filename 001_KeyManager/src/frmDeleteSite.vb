@@ -30,7 +30,7 @@ Public Class frmDeleteSite
         Try
             'Gather the sites
             For Each DBfile In Directory.GetFiles(String.Format("{0}\Database", My.Application.Info.DirectoryPath), "*.accdb", SearchOption.TopDirectoryOnly)
-                ListSites.Items.Add(Replace(Path.GetFileName(DBfile), ".accdb", ""))
+                ListSites.Items.Add(Path.GetFileNameWithoutExtension(DBfile))
             Next
 
             ' Selecting the first item keeps ListSites.Text non-empty whenever a site exists,
