@@ -198,7 +198,7 @@ Public Class frmDoor
 
     Private Sub btnAddFloor_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnAddFloor.Click
         Try
-            Dim frmFL As New frmFloor(0)
+            Using frmFL As New frmFloor(0)
             If frmFL.ShowDialog(Me) <> Windows.Forms.DialogResult.OK Then Return
             Dim row = dtFloors.NewRow()
             Dim Building As Integer = CInt(frmFL.comboBuildings.SelectedValue)
@@ -223,7 +223,8 @@ Public Class frmDoor
             dtFloors.Rows.Add(row)
             fnDatabaseUpdate(dtFloors, gACC_DA_Floors, gSQL_DA_Floors)
             Application.DoEvents()
-            comboFloors.SelectedIndex = comboFloors.Items.Count - 1
+            comboFloors.SelectedValue = (Building << 8) + RedBr
+            End Using
         Catch ex As Exception
             MsgBox(MethodBase.GetCurrentMethod().Name & ", Exception: ," & ex.Message)
         End Try
@@ -233,11 +234,13 @@ Public Class frmDoor
         ' The picture file is named after the model's RedBr value. A missing file just clears the
         ' image.
         Dim imgFilename As String = String.Format("{0}/Devices/{1}.png", My.Application.Info.DirectoryPath, ComboDeviceModel.SelectedValue)
+        Dim oldImage As System.Drawing.Image = PictureDevice.BackgroundImage
         If System.IO.File.Exists(imgFilename) Then
             PictureDevice.BackgroundImage = System.Drawing.Image.FromFile(imgFilename)
         Else
             PictureDevice.BackgroundImage = Nothing
         End If
+        If oldImage IsNot Nothing Then oldImage.Dispose()
         lblReaderWeb.Text = (TryCast(ComboDeviceModel.SelectedItem, DataRowView)).Row.Item("WebPage").ToString
         Dim DeviceType = CByte(ComboDeviceModel.SelectedValue)
         IsUZReader = If(IsUZDevice(DeviceType), True, False)

@@ -210,6 +210,16 @@ Public Class HardwareTests
         Dim room = SavedDoors().Rows.Find((((1 << 8) + 2) << 8) + 1)
         Assert.Equal("201", room("Name"))
         Assert.Equal({1, (1 << 8) + 2, 1, 0, "1"}, {room("DoorType"), room("Floor"), room("Building"), room("DoorGroup"), room("ExitPath")})
+
+        ' A new floor whose name sorts first is still the one the room gets.
+        FloorName = "Attic"
+        DoorFill = Sub(d)
+                       d.txtName.Text = "301"
+                       d.ComboDeviceModel.SelectedValue = 1
+                       d.btnAddFloor.PerformClick()
+                   End Sub
+        AddDoor(frm)
+        Assert.Equal((1 << 8) + 3, SavedDoors().Select("Name = '301'").Single()("Floor"))
         Assert.Empty(MsgBoxTexts)
     End Sub
 
