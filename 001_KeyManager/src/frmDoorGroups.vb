@@ -103,6 +103,7 @@ Public Class frmDoorGroups
             While dtDoorGroups.Rows.Contains(NewRedBr) AndAlso NewRedBr <= 255
                 NewRedBr += 1
             End While
+            If NewRedBr > 255 Then Exit Sub
 
             Dim RowNew As DataRow = dtDoorGroups.NewRow
             RowNew("RedBr") = NewRedBr
