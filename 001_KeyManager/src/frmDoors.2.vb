@@ -187,7 +187,7 @@ Partial Public Class frmDoors
                     IO.File.Copy(dbSource, backupTarget)
                     ' The resource text holds "dbfile" for the backup path and "lf" for line
                     ' breaks.
-                    If MessageBox.Show(Replace(Replace(My.Resources.AutoBackupAccessDB, "dbfile", backupTarget), "lf", vbCrLf), "", MessageBoxButtons.YesNo, MessageBoxIcon.Warning) = DialogResult.Yes Then
+                    If MessageBox.Show(Replace(Replace(My.Resources.AutoBackupAccessDB, "lf", vbCrLf), "dbfile", backupTarget), "", MessageBoxButtons.YesNo, MessageBoxIcon.Warning) = DialogResult.Yes Then
                         System.Diagnostics.Process.Start("explorer.exe", backupRepository)
                     End If
                 Else

@@ -513,7 +513,7 @@ Public Class HardwareTests
         ' The message names the file as the program builds its path.
         Dim backup = $"{Key_Manager.My.Application.Info.DirectoryPath}\Database\RepositoryBackup\{Path.GetFileName(Directory.GetFiles(backups, "HwBackup Automatic backup *.accdb").Max)}"
         Assert.Equal(before + 1, Directory.GetFiles(backups, "HwBackup Automatic backup *").Length)
-        Assert.Equal(Replace(Replace(Key_Manager.My.Resources.AutoBackupAccessDB, "dbfile", backup), "lf", vbCrLf), MsgBoxTexts.Single)
+        Assert.Equal(Replace(Replace(Key_Manager.My.Resources.AutoBackupAccessDB, "lf", vbCrLf), "dbfile", backup), MsgBoxTexts.Single)
         Assert.Equal(2, fnSet_DA_Doors("SELECT * FROM Doors").Rows.Count)
     End Sub
 
