@@ -176,7 +176,10 @@ Partial Public Class frmDoors
                         For u = 1 To &HFF
                             If dtDoorGroups.Rows.Contains(u) = False Then Exit For
                         Next
-                        If u > &HFF Then MessageBox.Show($"{My.Resources.MaxGroupsMessage} ({&HFF})")
+                        If u > &HFF Then
+                            MessageBox.Show($"{My.Resources.MaxGroupsMessage} ({&HFF})")
+                            Return
+                        End If
                         dRow("RedBr") = u
 
                         dtDoorGroups.Rows.Add(dRow)
@@ -254,11 +257,15 @@ Partial Public Class frmDoors
                                                             My.Application.Info.DirectoryPath, ComboDeviceModel.SelectedValue)
         ' The picture is looked up as Devices\<model value>.png under the program folder. A
         ' missing file clears the picture.
+        Dim oldImage As Image = PictureDevice.BackgroundImage
         If IO.File.Exists(DevicePictureFileName) Then
-            PictureDevice.BackgroundImage = Image.FromFile(DevicePictureFileName)
+            Using img As Image = Image.FromFile(DevicePictureFileName)
+                PictureDevice.BackgroundImage = New Bitmap(img)
+            End Using
         Else
             PictureDevice.BackgroundImage = Nothing
         End If
+        If oldImage IsNot Nothing Then oldImage.Dispose()
         lblReaderWeb.Text = TryCast(ComboDeviceModel.SelectedItem, DataRowView).Row("WebPage").ToString()
 
         Dim cReader As Byte = ComboDeviceModel.SelectedValue
@@ -326,9 +333,9 @@ Partial Public Class frmDoors
             dRow("Name") = r
             dtDoorGroups.Rows.Add(dRow)
             fnDatabaseUpdate(dtDoorGroups, gACC_DA_DoorGroups, gSQL_DA_DoorGroups)
-            ' DoEvents lets the group combo take in the new row before the last item is selected.
+            ' DoEvents lets the group combo take in the new row before it is selected.
             Application.DoEvents()
-            ComboDoorGroups.SelectedIndex = ComboDoorGroups.Items.Count - 1
+            ComboDoorGroups.SelectedValue = i
         Catch ex As Exception
             MsgBox(Reflection.MethodInfo.GetCurrentMethod.Name & ", Exception: ," & ex.Message)
         End Try
