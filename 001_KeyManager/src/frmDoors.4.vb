@@ -101,6 +101,7 @@ Partial Public Class frmDoors
             Dim dv As New DataView
             dv = New DataView(gdtDeviceModels, String.Format("RedBr IN {0}", "(1,2,9)"), "RedBr", DataViewRowState.CurrentRows)
             ComboDeviceModel.DataSource = New BindingSource(dv, Nothing)
+            dvDeviceModels.RowFilter = String.Empty
             ComboDeviceModel.SelectedIndex = 0
 
             ComboDoorGroups.SelectedIndex = 0
