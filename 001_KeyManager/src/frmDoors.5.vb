@@ -303,11 +303,13 @@ Partial Public Class frmDoors
                 If (Flags And &H10) > 0 Then
                     Dim lstHolidays() As DataRow = If(KeyManagerSettings.DBIsAccess, gdtHolidays, fnSet_DA_Holidays("SELECT * FROM Holidays WHERE HolidayEnabled = TRUE")).Select("HolidayEnabled = TRUE")
                     For Each holiday As DataRow In lstHolidays
+                        If HolidaysCount >= 16 Then Exit For
                         HolidaysCount = HolidaysCount + 1 ' Broj praznika
                         ' Using a fixed non-leap year makes the day number independent of the year
                         ' stored with the holiday.
                         Dim DayOfYearFrom As Integer = New Date(2021, CDate(holiday.Item("HolidayStart")).Month, CDate(holiday.Item("HolidayStart")).Day).DayOfYear - 1 ' Hak- 2048 . 11 . day of year - date time day of year pa -1 zato sto je od 0 ne od 1
                         Dim DayOfYearTo As Integer = New Date(2021, CDate(holiday.Item("HolidayEnd")).Month, CDate(holiday.Item("HolidayEnd")).Day).DayOfYear - 1  ' Hak- 2048 . 11 . day of year - date time day of year pa -1 zato sto je od 0 ne od 1
+                        If DayOfYearTo < DayOfYearFrom Then DayOfYearTo = DayOfYearTo + 365
                         ' Each entry uses three parts. Bit 15 is always set, bits 9-14 hold the
                         ' length in days and bits 0-8 hold the 0-based start day. Example: 24 to
                         ' 26 December gives 357 and 359, so the entry is &H8000 + (2 << 9) + 357 =

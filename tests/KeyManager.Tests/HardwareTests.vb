@@ -255,7 +255,14 @@ Public Class HardwareTests
         StartMsgBoxCatcher()
         OpenNewSite("HwCardsUZ")
         Dim frm = Open(New frmDoors(0))
-        DoorFill = DoorDialog("Back door", 6)
+        ' A holiday over the new year, on the door's config card.
+        gdtHolidays.Rows(0)("HolidayEnabled") = True
+        gdtHolidays.Rows(0)("HolidayStart") = #12/24/2026#
+        gdtHolidays.Rows(0)("HolidayEnd") = #1/2/2027#
+        DoorFill = Sub(d)
+                       DoorDialog("Back door", 6)(d)
+                       d.CheckHolidays.Checked = True
+                   End Sub
         AddDoor(frm)
         frm.TabControlDoor.SelectedTab = frm.TabPageCards
         Dim R = Key_Manager.My.Resources.Resources.ResourceManager
@@ -270,6 +277,7 @@ Public Class HardwareTests
             Dim shown = ReadCard()
             Assert.StartsWith(R.GetString(card.Kind), shown)
             Assert.Contains($"{R.GetString("repDoor")} - {card.Door}", shown)
+            If card.Button Is frm.btnConfigCard Then Assert.Contains($"24 {R.GetString("Month12")} - 2 {R.GetString("Month1")}", shown)
         Next
 
         ' The config card on a sector card: four sectors after the site's card sector, under the site key.
