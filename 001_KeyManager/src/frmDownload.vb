@@ -70,7 +70,7 @@ Public Class frmDownload
                     End If
                     ' A click compares the button text against DownloadText to decide whether to
                     ' back up first.
-                    colCaption = DownloadText
+                    If File.Exists(sLocalFile) Then colCaption = DownloadText
                     dgvSites.Rows.Add(sFiles(i), LastModified, LocalDBFile, colCaption)
                 Next
             End If
