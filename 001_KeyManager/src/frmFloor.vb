@@ -35,7 +35,7 @@ Public Class frmFloor
         ' RedBr 0 means a new floor. Any other value is the key of the floor being edited, and its
         ' building cannot be changed.
         If RedBr = 0 Then
-            comboBuildings.SelectedIndex = 0
+            If comboBuildings.Items.Count > 0 Then comboBuildings.SelectedIndex = 0
             Exit Sub
         End If
 
@@ -81,7 +81,7 @@ Public Class frmFloor
             dtBuildings.Rows.Add(nRow)
             fnDatabaseUpdate(dtBuildings, gACC_DA_Buildings, gSQL_DA_Buildings)
             Application.DoEvents()
-            comboBuildings.SelectedIndex = comboBuildings.Items.Count - 1
+            comboBuildings.SelectedValue = iRedBr
         Catch ex As Exception
             MsgBox(Reflection.MethodBase.GetCurrentMethod().Name & ", Exception: ," & ex.Message)
         End Try
