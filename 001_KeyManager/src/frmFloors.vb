@@ -72,7 +72,7 @@ Public Class frmFloors
         ' No floor is current, so rowFloor is cleared and Edit and Delete do nothing.
         If e.RowIndex < 0 Then
             rowFloor = Nothing
-            dvRooms.RowFilter = "DoorGroup = 0"
+            dvRooms.RowFilter = "RedBr = 0"
             Exit Sub
         End If
 
@@ -86,7 +86,7 @@ Public Class frmFloors
 
     Private Sub btnAdd_Click(sender As Object, e As EventArgs) Handles btnAdd.Click
         Try
-            Dim Forma As New frmFloor(0)
+            Using Forma As New frmFloor(0)
             If Forma.ShowDialog(Me) <> DialogResult.OK Then Exit Sub
 
             Dim row As DataRow = dtFloors.NewRow
@@ -108,6 +108,7 @@ Public Class frmFloors
 
             dtFloors.Rows.Add(row)
             fnDatabaseUpdate(dtFloors, gACC_DA_Floors, gSQL_DA_Floors)
+            End Using
 
         Catch ex As Exception
             MsgBox(Reflection.MethodInfo.GetCurrentMethod().Name + ", Exception: ," + ex.Message)
