@@ -35,7 +35,7 @@ Public Class frmHolidays
             New stHolidays With {.HolName = "Reformationstag", .StartDay = 31, .StartMonth = 10, .StopDay = 31, .StopMonth = 10, .EnableHoliday = True},
             New stHolidays With {.HolName = "Allerheiligen", .StartDay = 1, .StartMonth = 11, .StopDay = 1, .StopMonth = 11, .EnableHoliday = True},
             New stHolidays With {.HolName = "Buß- und Bettag", .StartDay = 22, .StartMonth = 11, .StopDay = 22, .StopMonth = 11, .EnableHoliday = True},
-            New stHolidays With {.HolName = "Erster Weihnachtsfeiertag", .StartDay = 25, .StartMonth = 12, .StopDay = 26, .StopMonth = 12, .EnableHoliday = True},
+            New stHolidays With {.HolName = "Erster Weihnachtsfeiertag", .StartDay = 25, .StartMonth = 12, .StopDay = 25, .StopMonth = 12, .EnableHoliday = True},
             New stHolidays With {.HolName = "Zweiter Weihnachtsfeiertag", .StartDay = 26, .StartMonth = 12, .StopDay = 26, .StopMonth = 12, .EnableHoliday = True}
         }
     ''' <summary>
@@ -49,7 +49,7 @@ Public Class frmHolidays
             New stHolidays With {.HolName = "Fête du huitième mai Or Jour de la Victoire 45", .StartDay = 8, .StartMonth = 5, .StopDay = 8, .StopMonth = 5, .EnableHoliday = True},
             New stHolidays With {.HolName = "Jour de l'Ascension, 40 days after Easter", .StartDay = 25, .StartMonth = 5, .StopDay = 25, .StopMonth = 5, .EnableHoliday = True},
             New stHolidays With {.HolName = "Lundi de Pentecôte", .StartDay = 5, .StartMonth = 6, .StopDay = 5, .StopMonth = 6, .EnableHoliday = True},
-            New stHolidays With {.HolName = "Fête nationale", .StartDay = 14, .StartMonth = 6, .StopDay = 14, .StopMonth = 6, .EnableHoliday = True},
+            New stHolidays With {.HolName = "Fête nationale", .StartDay = 14, .StartMonth = 7, .StopDay = 14, .StopMonth = 7, .EnableHoliday = True},
             New stHolidays With {.HolName = "Assomption", .StartDay = 15, .StartMonth = 8, .StopDay = 15, .StopMonth = 8, .EnableHoliday = True},
             New stHolidays With {.HolName = "La Toussaint", .StartDay = 1, .StartMonth = 11, .StopDay = 1, .StopMonth = 11, .EnableHoliday = True},
             New stHolidays With {.HolName = "Jour d'armistice", .StartDay = 11, .StartMonth = 11, .StopDay = 11, .StopMonth = 11, .EnableHoliday = True},

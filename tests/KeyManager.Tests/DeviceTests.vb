@@ -140,7 +140,7 @@ Public Class DeviceTests
         Dim saved = fnSet_DA_Holidays("SELECT * FROM Holidays ORDER BY RedBr").Rows
         Assert.Equal("Neujahrstag", saved(0)("Name"))
         Assert.Equal(DateSerial(Now.Year, 12, 25), saved(14)("HolidayStart"))
-        Assert.Equal(DateSerial(Now.Year, 12, 26), saved(14)("HolidayEnd"))
+        Assert.Equal(DateSerial(Now.Year, 12, 25), saved(14)("HolidayEnd"))
     End Sub
 
     <Fact>
