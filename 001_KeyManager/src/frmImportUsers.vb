@@ -80,6 +80,7 @@ Public Class frmImportUsers
     End Sub
 
     Private Sub btnOpenExcel_Click(sender As Object, e As EventArgs) Handles btnOpenExcel.Click
+        Dim objConnection As OleDbConnection = Nothing
         Try
             Dim dlgExcelFile As New OpenFileDialog
             dlgExcelFile.Filter = "Excel files|*.xlsx"
@@ -90,7 +91,7 @@ Public Class frmImportUsers
 
             ' With no HDR setting the provider treats the first sheet row as column headers.
             Dim strConnectionString As String = String.Format("provider=Microsoft.ACE.OLEDB.12.0; Data Source='{0}'; Extended Properties=Excel 12.0;", dlgExcelFile.FileName)
-            Dim objConnection As New OleDbConnection(strConnectionString)
+            objConnection = New OleDbConnection(strConnectionString)
             objConnection.Open()
 
             Dim dtSheets As DataTable = objConnection.GetSchema("Tables")
@@ -160,7 +161,8 @@ Public Class frmImportUsers
             ImportColumn.DefaultValue = My.Resources.ImportStatusNotChecked
             ' The status column is forced to ordinal 0; the zero-means-unmapped rule in
             ' findColumnsIndex depends on it.
-            dtExcelUsers.Columns.Add(ImportColumnName, GetType(String)).SetOrdinal(0)
+            dtExcelUsers.Columns.Add(ImportColumn)
+            ImportColumn.SetOrdinal(0)
 
             dgvExcel.DataSource = dtExcelUsers
 
@@ -184,6 +186,8 @@ Public Class frmImportUsers
             btnCheckData.Enabled = False
             btnImport.Enabled = False
             MsgBox(ex.ToString)
+        Finally
+            If objConnection IsNot Nothing Then objConnection.Close()
         End Try
     End Sub
 
@@ -207,6 +211,7 @@ Public Class frmImportUsers
                 Next
             Else
                 c.Visible = False
+                c.HeaderText = c.DataPropertyName
             End If
         Next
 
@@ -346,7 +351,7 @@ Public Class frmImportUsers
                 Next
                 If rows.Count > 0 Then DataHasErrors = True
             End If
-            txtStatus.Text += String.Format("{0}{1} 1", vbCrLf, My.Resources.CheckingDetail)
+            txtStatus.Text += String.Format("{0}{1}", vbCrLf, My.Resources.CheckingDetail)
             Application.DoEvents()
             If ExcelGridDetail1ColumnIndex > 0 Then
                 Dim colDetail1 As String = dgvExcel.Columns(ExcelGridDetail1ColumnIndex).DataPropertyName
@@ -474,7 +479,7 @@ Public Class frmImportUsers
             ' The department count is taken before any inserts so the number added can be reported
             ' below, for example 12 before and 15 after gives 3.
             Dim OldDepartmentsSize As Integer = dtDepartments.Rows.Count
-            Dim row1 As DataRow = dtDepartments.Select(String.Format("[Name] = '{0}'", ComboDepartment.Text)).FirstOrDefault
+            Dim row1 As DataRow = dtDepartments.Select(String.Format("[Name] = '{0}'", ComboDepartment.Text.Replace("'", "''"))).FirstOrDefault
             If row1 Is Nothing Then
                 Dim row As DataRow
                 row = dtDepartments.NewRow
@@ -487,7 +492,7 @@ Public Class frmImportUsers
             End If
             If ExcelGridDepartmentColumnIndex > 0 Then
                 Dim AddedDepartments As New List(Of String)
-                Dim dr() As DataRow = dtExcelUsers.Select(String.Format("LEN([{0}]) > 0", colDepartment))
+                Dim dr() As DataRow = dtExcelUsers.Select(String.Format("[{0}] = '{1}' AND LEN([{2}]) > 0", ImportColumnName, My.Resources.WillBeImported, colDepartment))
                 For Each row As DataRow In dr
                     ' Upper-casing does not hurt the lookup below, because dtDepartments ignores
                     ' case. The first spelling seen is the one that gets added.
@@ -496,7 +501,7 @@ Public Class frmImportUsers
                     ' does not ignore case. A department differing only in case is still found by
                     ' the table lookup, so it is not added again.
                     If AddedDepartments.FindIndex(Function(q As String) q.ToUpper = ss) < 0 AndAlso ss <> ComboDepartment.Text Then
-                        If dtDepartments.Select(String.Format("Name = '{0}'", ss)).FirstOrDefault Is Nothing Then
+                        If dtDepartments.Select(String.Format("Name = '{0}'", ss.Replace("'", "''"))).FirstOrDefault Is Nothing Then
                             AddedDepartments.Add(row(colDepartment).ToString)
                         End If
                     End If
@@ -529,9 +534,9 @@ Public Class frmImportUsers
                 If ExcelGridDepartmentColumnIndex > 0 Then
                     ' Each user is saved on its own, so an exception here ends the loop with
                     ' earlier users already stored; the message is returned to the caller.
-                    rc("Department") = CType(dtDepartments.Select(String.Format("[Name] = '{0}'", r(colDepartment))).First.Item("RedBr"), Integer)
+                    rc("Department") = CType(dtDepartments.Select(String.Format("[Name] = '{0}'", r(colDepartment).ToString.Replace("'", "''"))).First.Item("RedBr"), Integer)
                 Else
-                    rc("Department") = CType(dtDepartments.Select(String.Format("[Name] = '{0}'", ComboDepartment.Text)).First.Item("RedBr"), Integer)
+                    rc("Department") = CType(dtDepartments.Select(String.Format("[Name] = '{0}'", ComboDepartment.Text.Replace("'", "''"))).First.Item("RedBr"), Integer)
                 End If
                 rc("Phones") = If(ExcelGridTelColumnIndex > 0, r(colPhones).ToString, "")
                 rc("Emails") = If(ExcelGridEmailColumnIndex > 0, r(colEmails).ToString, "")

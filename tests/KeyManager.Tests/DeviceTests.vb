@@ -147,7 +147,7 @@ Public Class DeviceTests
     Public Sub ImportReportsTheFaultyRowAndImportsTheOthers()
         StartMsgBoxCatcher()
         ExcelFile = Path.Combine(Path.GetTempPath(), "DeviceImport.xlsx")
-        WriteSheet(ExcelFile, "Staff", {{"Name", "Department"}, {"Ana Test", "Sales"}, {New String("x"c, 81), "Sales"}, {"Ivo Test", ""}})
+        WriteSheet(ExcelFile, "Staff", {{"Name", "Department"}, {"Ana Test", "Sales"}, {New String("x"c, 81), "Sales"}, {"Ivo Test", ""}, {New String("y"c, 81), "Ghost"}})
         OpenNewSite("DeviceImport")
         Dim frm As New frmImportUsers
         frm.Show()
@@ -168,6 +168,8 @@ Public Class DeviceTests
         Dim departments = fnSet_DA_Departments()
         Assert.Equal({"Ana Test:Sales", $"Ivo Test:{defaultDepartment}"},
                      users.Select(Function(u) $"{u("Name")}:{departments.Select($"RedBr = {u("Department")}")(0)("Name")}"))
+        ' A rejected row adds no department.
+        Assert.Empty(departments.Select("Name = 'Ghost'"))
     End Sub
 
     ''' <summary>An .xlsx with one sheet, rows of inline text.</summary>
