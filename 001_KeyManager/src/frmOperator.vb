@@ -154,7 +154,7 @@ Public Class frmOperator
             dr("RedBr") = 0
             dtOperators.Rows.Add(dr)
 
-            fnDatabaseUpdateWithAutoincrement(dtOperators, gACC_DA_Operators, gSQL_DA_Operators)
+            If Not fnDatabaseUpdateWithAutoincrement(dtOperators, gACC_DA_Operators, gSQL_DA_Operators) AndAlso dr.RowState = DataRowState.Added Then dtOperators.Rows.Remove(dr)
 
             Me.Close()
 
