@@ -130,11 +130,12 @@ Public Class frmOperators
     End Sub
 
     Private Sub btnChangePassword_Click(sender As Object, e As EventArgs) Handles btnChangePassword.Click
-        Dim chPass As New frmChangePassword
+        Using chPass As New frmChangePassword
         If chPass.ShowDialog = Windows.Forms.DialogResult.OK Then
             rowOperator("Lozinka") = chPass.txtPasswordNew.Text
             fnDatabaseUpdate(dtOperators, gACC_DA_Operators, gSQL_DA_Operators)
         End If
+        End Using
     End Sub
 
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
@@ -168,7 +169,7 @@ Public Class frmOperators
         txtName.Clear()
         txtLogin.Clear()
 
-        Dim strPermissions() As String = Split(rowOperator("Permissions").ToString, ",")
+        Dim strPermissions() As String = If(rowOperator Is Nothing, New String() {}, Split(rowOperator("Permissions").ToString, ","))
         CheckFull.Checked = False
         CheckHardwareSettings.Checked = False
         CheckReports.Checked = False
