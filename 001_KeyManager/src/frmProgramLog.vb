@@ -55,14 +55,14 @@ Public Class frmProgramLog
     ''' the DataTable.
     ''' </summary>
     Private Sub dgvEvents_FilterStringChanged(sender As Object, e As EventArgs) Handles dgvEvents.FilterStringChanged
-        bindingSource.Filter = dgvEvents.FilterString
+        If bindingSource IsNot Nothing Then bindingSource.Filter = dgvEvents.FilterString
     End Sub
 
     ''' <summary>
     ''' The columns use Programmatic sort mode, so rows are ordered only through this sort string.
     ''' </summary>
     Private Sub dgvEvents_SortStringChanged(sender As Object, e As EventArgs) Handles dgvEvents.SortStringChanged
-        bindingSource.Sort = dgvEvents.SortString
+        If bindingSource IsNot Nothing Then bindingSource.Sort = dgvEvents.SortString
     End Sub
 
     Private Sub btnReport_Click(sender As Object, e As EventArgs) Handles btnReport.Click
@@ -71,16 +71,16 @@ Public Class frmProgramLog
         If modKeyManagerSettings.KeyManagerSettings.DBIsAccess Then
             ' The upper bound is the day after dtpTo, so the whole last day is included. Only the
             ' date part is sent, so the time of day on both pickers is dropped. A range of the 1st
-            ' to the 7th queries the 1st to the 8th, and BETWEEN also takes rows stamped exactly
-            ' at midnight on the 8th. Access date literals are read as month/day/year, hence the
+            ' to the 7th queries the 1st up to, but not including, midnight on the 8th.
+            ' Access date literals are read as month/day/year, hence the
             ' invariant "M/d/yyyy".
-            dtProgramLog = fnSet_DA_ProgramLogReport(String.Format("SELECT * FROM ProgramLog WHERE EventTime BETWEEN #{0}# AND #{1}#",
+            dtProgramLog = fnSet_DA_ProgramLogReport(String.Format("SELECT * FROM ProgramLog WHERE EventTime >= #{0}# AND EventTime < #{1}#",
                                                                    dtpFrom.Value.ToString("M/d/yyyy", System.Globalization.CultureInfo.InvariantCulture),
                                                                    dtpTo.Value.AddDays(1).ToString("M/d/yyyy", System.Globalization.CultureInfo.InvariantCulture)))
         Else
             ' CONVERT reads the "yyyyMMdd" form the same way whatever the server's language or
             ' date format setting.
-            dtProgramLog = fnSet_DA_ProgramLogReport(String.Format("SELECT * FROM ProgramLog WHERE EventTime BETWEEN CONVERT(DATETIME,'{0}') AND CONVERT(DATETIME,'{1}')",
+            dtProgramLog = fnSet_DA_ProgramLogReport(String.Format("SELECT * FROM ProgramLog WHERE EventTime >= CONVERT(DATETIME,'{0}') AND EventTime < CONVERT(DATETIME,'{1}')",
                                                                    dtpFrom.Value.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture),
                                                                    dtpTo.Value.AddDays(1).ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture)))
         End If
@@ -121,8 +121,9 @@ Public Class frmProgramLog
             Dim save As New SaveFileDialog With {.Filter = "PDF Files(*.pdf)|*.pdf",
                                                  .FileName = $"{SiteName}_{My.Resources.ProgramLog} {Now:yyyy.MM.dd HH_mm_ss}"}
             If save.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-                createPdfDocument.Save(save.FileName, False)
-                If MessageBox.Show(My.Resources.OpenPDFQuestion, My.Resources.PDFCreated, MessageBoxButtons.OKCancel) = System.Windows.Forms.DialogResult.OK Then
+                Dim pdf As DataGridViewToPdf = createPdfDocument()
+                If pdf IsNot Nothing Then pdf.Save(save.FileName, False)
+                If pdf IsNot Nothing AndAlso MessageBox.Show(My.Resources.OpenPDFQuestion, My.Resources.PDFCreated, MessageBoxButtons.OKCancel) = System.Windows.Forms.DialogResult.OK Then
                     Process.Start(save.FileName)
                 End If
             End If
@@ -180,7 +181,8 @@ Public Class frmProgramLog
 
     Private Sub btnPrint_Click(sender As Object, e As EventArgs) Handles btnPrint.Click
         Try
-            createPdfDocument.Print()
+            Dim pdf As DataGridViewToPdf = createPdfDocument()
+            If pdf IsNot Nothing Then pdf.Print()
         Catch ex As Exception
             MsgBox(System.Reflection.MethodBase.GetCurrentMethod.Name & ", Exception: ," & ex.Message)
         End Try
