@@ -202,6 +202,7 @@ Public Class frmReadEventCard
             Dim dtCurrent As UInteger
             For idx As Integer = 7 To BlockData.Count Step 12
                 dtCurrent = BitConverter.ToUInt32(BlockData, idx)
+                If dtCurrent = 0 OrElse dtCurrent = UInteger.MaxValue Then Continue For
                 If dtCurrent < dtMin Then dtMin = dtCurrent
                 If dtCurrent > dtMax Then dtMax = dtCurrent
             Next
