@@ -130,6 +130,12 @@ Public Class frmReplaceGuestCard
         Return
       End If
 
+      Dim changedCols = {"Options1", "ValidEnd", "ValidStart", "Replacing", "Detail1", "GuestRooms"}
+      Dim oldValues(changedCols.Length - 1) As Object
+      For i = 0 To changedCols.Length - 1
+        oldValues(i) = drNewCard(changedCols(i))
+      Next
+
       drNewCard("Options1") = 9
       drNewCard("ValidEnd") = drCurrentCard("ValidEnd")
       drNewCard("ValidStart") = drCurrentCard("ValidStart")
@@ -139,7 +145,17 @@ Public Class frmReplaceGuestCard
 
       ' Only a successful card write blacklists the old card, records ReplacedBy and saves;
       ' Replacing and ReplacedBy link the two rows both ways.
-      If WriteUserCard(True, True, dtDoors, drNewCard, drCurrentCard("RedBr").ToString) Then
+      Dim written = False
+      Try
+        written = WriteUserCard(True, True, dtDoors, drNewCard, drCurrentCard("RedBr").ToString)
+      Finally
+        If Not written Then
+          For i = 0 To changedCols.Length - 1
+            drNewCard(changedCols(i)) = oldValues(i)
+          Next
+        End If
+      End Try
+      If written Then
         drCurrentCard("Blacklisted") = True
         drCurrentCard("ReplacedBy") = cardId.IDString
         fnDatabaseUpdate(dtCards, gACC_DA_Cards, gSQL_DA_Cards)
