@@ -15,7 +15,7 @@ Public Class frmRepositoryOptions
     End Sub
 
     Private Sub btnFolder_Click(sender As Object, e As EventArgs) Handles btnFolder.Click
-        Dim fb As New FolderBrowserDialog With {
+        Using fb As New FolderBrowserDialog With {
             .SelectedPath = lblFolder.Text,
             .ShowNewFolderButton = True
         }
@@ -28,6 +28,7 @@ Public Class frmRepositoryOptions
                 lblFolder.Text = fb.SelectedPath
             End If
         End If
+        End Using
 
     End Sub
 
