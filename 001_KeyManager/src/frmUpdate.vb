@@ -30,7 +30,8 @@ Public Class frmUpdate
 
         Try
             Process.Start(OEM.DownloadFolder)
-        Catch
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
     End Sub
     Private Sub frmUpdate_Load(sender As Object, e As EventArgs) Handles MyBase.Load
