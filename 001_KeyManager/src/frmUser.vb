@@ -105,8 +105,9 @@ Public Class frmUser
     End Sub
 
     Private Sub btnWebcam_Click(sender As Object, e As EventArgs) Handles btnWebcam.Click
-        Dim frm As New frmCamera(picFoto)
-        frm.ShowDialog()
+        Using frm As New frmCamera(picFoto)
+            frm.ShowDialog()
+        End Using
     End Sub
 
     Private Sub btnUnsetFoto_Click(sender As Object, e As EventArgs) Handles btnUnsetFoto.Click
@@ -114,6 +115,7 @@ Public Class frmUser
     End Sub
 
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
+        Dim row As DataRow = Nothing
         Try
 
             If txtName.TextLength = 0 Then txtName.Focus() : Exit Sub
@@ -127,7 +129,7 @@ Public Class frmUser
             End If
 
             'Add Data to new row
-            Dim row As DataRow = dtUsers.NewRow
+            row = dtUsers.NewRow
             row("RedBr") = 0
             row("Name") = txtName.Text
             row("EmployeeID") = txtEmplID.Text
@@ -157,10 +159,15 @@ Public Class frmUser
             dtUsers.Rows.Add(row)
 
 
-            fnDatabaseUpdateWithAutoincrement(dtUsers, gACC_DA_Users, gSQL_DA_Users)
+            If Not fnDatabaseUpdateWithAutoincrement(dtUsers, gACC_DA_Users, gSQL_DA_Users) Then
+                If row.RowState = DataRowState.Added Then dtUsers.Rows.Remove(row)
+                Exit Sub
+            End If
 
         Catch ex As Exception
             MsgBox(Reflection.MethodInfo.GetCurrentMethod.Name & ", Exception: ," & ex.Message)
+            If row IsNot Nothing AndAlso row.RowState = DataRowState.Added Then dtUsers.Rows.Remove(row)
+            Exit Sub
         End Try
         ' The early Exit Sub paths never reach this line, so the dialog stays open for correction.
         Me.DialogResult = Windows.Forms.DialogResult.OK
