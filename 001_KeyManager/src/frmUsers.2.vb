@@ -441,6 +441,7 @@ Partial Public Class frmUsers
     Private Sub btnWebcam_Click(sender As Object, e As EventArgs) Handles btnWebcam.Click
         Dim frmSnap As New frmCamera(picFoto)
         frmSnap.ShowDialog()
+        frmSnap.Dispose()
     End Sub
 
     Private Sub btnUnsetFoto_Click(sender As Object, e As EventArgs) Handles btnUnsetFoto.Click
@@ -504,9 +505,9 @@ Partial Public Class frmUsers
 
         Catch ex As Exception
             MsgBox(System.Reflection.MethodInfo.GetCurrentMethod.Name & ", Exception: ," & ex.Message)
+        Finally
+            AddHandler ComboUsers.SelectedIndexChanged, AddressOf ComboUsers_SelectedIndexChanged
         End Try
-
-        AddHandler ComboUsers.SelectedIndexChanged, AddressOf ComboUsers_SelectedIndexChanged
     End Sub
 
 
