@@ -6,10 +6,10 @@ Partial Public Class frmUsers
 
     Private Sub btnSaveTemplate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveTemplate.Click
         Try
-            Dim frmNewCardTemplateNameX As New frmNewCardTemplateName
+            Using frmNewCardTemplateNameX As New frmNewCardTemplateName
             If frmNewCardTemplateNameX.ShowDialog <> Windows.Forms.DialogResult.OK Then Exit Sub
             ' A template name already in use is rejected before any row is built.
-            If dtCardTemplates.Select(String.Format("Name = '{0}'", frmNewCardTemplateNameX.txtName.Text)).FirstOrDefault IsNot Nothing Then
+            If dtCardTemplates.Select(String.Format("Name = '{0}'", frmNewCardTemplateNameX.txtName.Text.Replace("'", "''"))).FirstOrDefault IsNot Nothing Then
                 MsgBox(My.Resources.NameExists)
                 Exit Sub
             End If
@@ -81,6 +81,7 @@ Partial Public Class frmUsers
             If rowTemplateX.RowState = DataRowState.Detached Then dtCardTemplates.Rows.Add(rowTemplateX)
 
             fnDatabaseUpdateWithAutoincrement(dtCardTemplates, gACC_DA_CardTemplates, gsql_DA_CardTemplates)
+            End Using
         Catch ex As Exception
             MsgBox(MethodBase.GetCurrentMethod.Name & ", Exception: ," & ex.Message)
         End Try
@@ -89,8 +90,9 @@ Partial Public Class frmUsers
 #Region "User_UC"
     Private Sub btnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint.Click
         If rowCard Is Nothing Then Exit Sub
-        Dim frmCardPrintX As New frmCardPrint(RowUser, dtDepartments.Rows.Find(RowUser("Department").ToString)("Name").ToString, rowCard)
-        frmCardPrintX.ShowDialog(Me)
+        Using frmCardPrintX As New frmCardPrint(RowUser, dtDepartments.Rows.Find(RowUser("Department").ToString)("Name").ToString, rowCard)
+            frmCardPrintX.ShowDialog(Me)
+        End Using
     End Sub
 
     Private Sub btnWriteCard_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnWriteCard.Click
