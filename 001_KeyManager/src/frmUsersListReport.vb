@@ -88,10 +88,9 @@ Public Class frmUsersListReport
             dtUsersCopy.Columns.Add(column)
 
             For Each user As DataRow In dtUsersCopy.Rows
-                ' Rows.Find needs a primary key on the departments table. CInt fails on a DBNull
-                ' Department and aborts the whole load into the Catch. Users with no matching
-                ' department keep DepartmentName as DBNull.
-                row = dtDepartments.Rows.Find(CInt(user.Item("Department")))
+                ' Rows.Find needs a primary key on the departments table. Users with no Department
+                ' or no matching department keep DepartmentName as DBNull.
+                row = If(IsDBNull(user.Item("Department")), Nothing, dtDepartments.Rows.Find(CInt(user.Item("Department"))))
                 If row IsNot Nothing Then user.Item("DepartmentName") = row.Item("Name").ToString()
             Next
 
@@ -153,12 +152,12 @@ Public Class frmUsersListReport
     ''' happens when this string reaches the binding source.
     ''' </summary>
     Private Sub dgvUsersList_SortStringChanged(sender As Object, e As EventArgs) Handles dgvUsersList.SortStringChanged
-        bindingSource.Sort = dgvUsersList.SortString
+        If bindingSource IsNot Nothing Then bindingSource.Sort = dgvUsersList.SortString
     End Sub
     Private Sub dgvUsersList_FilterStringChanged(sender As Object, e As EventArgs) Handles dgvUsersList.FilterStringChanged
         ' The filter works the same way: the grid's menus only build the string, and the binding
         ' source applies it.
-        bindingSource.Filter = dgvUsersList.FilterString
+        If bindingSource IsNot Nothing Then bindingSource.Filter = dgvUsersList.FilterString
     End Sub
     Private Sub BtnPDF_Click(sender As Object, e As EventArgs) Handles btnPdf.Click
         Me.Cursor = Cursors.WaitCursor
@@ -169,8 +168,9 @@ Public Class frmUsersListReport
                 .FileName = String.Format("{0}_{1} {2:yyyy.MM.dd HH_mm_ss}", SiteName, My.Resources.Resources.UserList, Now())
             }
             If sfd.ShowDialog() = DialogResult.OK Then
-                createPdfDocument().Save(sfd.FileName, False)
-                If MessageBox.Show(My.Resources.Resources.OpenPDFQuestion, My.Resources.Resources.PDFCreated, MessageBoxButtons.OKCancel) = DialogResult.OK Then
+                Dim pdf As DataGridViewToPdf = createPdfDocument()
+                If pdf IsNot Nothing Then pdf.Save(sfd.FileName, False)
+                If pdf IsNot Nothing AndAlso MessageBox.Show(My.Resources.Resources.OpenPDFQuestion, My.Resources.Resources.PDFCreated, MessageBoxButtons.OKCancel) = DialogResult.OK Then
                     ' Opens the file with the application Windows associates with its extension.
                     Process.Start(sfd.FileName)
                 End If
@@ -233,7 +233,8 @@ Public Class frmUsersListReport
     Private Sub btnPrint_Click(sender As Object, e As EventArgs) Handles btnPrint.Click
         Try
             ' No wait cursor is set here, unlike the export buttons.
-            createPdfDocument().Print()
+            Dim pdf As DataGridViewToPdf = createPdfDocument()
+            If pdf IsNot Nothing Then pdf.Print()
         Catch ex As Exception
             MsgBox(System.Reflection.MethodBase.GetCurrentMethod().Name & ", Exception: ," & ex.Message)
         End Try
@@ -273,8 +274,7 @@ Public Class frmUsersListReport
         Catch ex As Exception
             MsgBox(System.Reflection.MethodBase.GetCurrentMethod().Name & ", Exception: ," & ex.Message)
         End Try
-        ' Reached only after the message above. Callers then call Save or Print on Nothing, which
-        ' lands in their own Catch and shows a second message.
+        ' Reached only after the message above. Callers check for Nothing and skip Save or Print.
         Return Nothing
     End Function
 
