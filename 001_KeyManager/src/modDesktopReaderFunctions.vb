@@ -160,7 +160,7 @@ Module modDesktopReaderFunctions
                                     ' Only rooms on XPR-model doors take a room slot. Every room
                                     ' found in dtDoors still adds its exit-path groups, and rooms
                                     ' not in dtDoors are skipped.
-                                    If IsXPRDevice(CByte(doorRow("DeviceModel"))) AndAlso xprRoomCount < 6 Then
+                                    If IsXPRDevice(CByte(doorRow("DeviceModel"))) AndAlso xprRoomCount < 5 Then
                                         Array.ConstrainedCopy(GetBytes(roomNumbers(roomIdx)), 0, classicKeysA2, xprRoomCount * 3, 3)
                                         xprRoomCount += 1
                                     End If
@@ -296,6 +296,7 @@ Module modDesktopReaderFunctions
                             Dim uzIDs As New List(Of Integer)
                             For Each item As Integer In guestRoomsNums
                                 doorInfo = dtDoors.Select($"RedBr = {item}").FirstOrDefault
+                                If doorInfo Is Nothing Then Continue For
                                 If CInt(doorInfo("UZID")) > 0 Then uzIDs.Add(CInt(doorInfo("UZID")))
                                 If doorInfo("ExitPath").ToString.Length > 0 Then groupList.AddRange(Array.ConvertAll(Split(doorInfo("ExitPath").ToString, ","), Function(x) CInt(x)))
                             Next

@@ -71,6 +71,18 @@ Public Class ReaderTests
     End Sub
 
     <Fact>
+    Public Sub CardWithSixXPRRoomsIsWrittenWithFiveOfThem()
+        For room = 102 To 106
+            modDatabase.gdtDoors.Rows.Add(room, $"Room {room}", 1, "", 1, 0)
+        Next
+        CardRow("GuestRooms") = "101,102,103,104,105,106"
+
+        StartMsgBoxCatcher()
+        Assert.True(modDesktopReaderFunctions.WriteUserCard(CardRow, "00000000000000"))
+        Assert.Empty(MsgBoxTexts)
+    End Sub
+
+    <Fact>
     Public Sub CardOfAnotherSiteIsNotWritten()
         ' Another site has given the card's first sector its own key.
         Dim blank As Byte() = {&HFF, &HFF, &HFF, &HFF, &HFF, &HFF}

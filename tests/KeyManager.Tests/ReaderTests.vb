@@ -60,6 +60,22 @@ Public Class ReaderTests
     End Sub
 
     <Fact>
+    Public Sub CardWithSixXPRRoomsIsWrittenWithFiveOfThem()
+        For room = 102 To 106
+            modDatabase.gdtDoors.Rows.Add(room, $"Room {room}", 1, "", 1)
+        Next
+        CardRow("GuestRooms") = "101,102,103,104,105,106"
+
+        StartMsgBoxCatcher()
+        Assert.True(modDesktopReaderFunctions.WriteUserCard(True, False, modDatabase.gdtDoors, CardRow, "00000000000000"))
+        DetailsCloser.Start()
+        modReadCardData.ReadCardData()
+
+        Assert.Empty(MsgBoxTexts)
+        Assert.Contains("105 - Room 105", CardDetailsText)
+    End Sub
+
+    <Fact>
     Public Sub CardOfAnotherSiteIsNotRead()
         ' Another site's application, under its own key, is on the card.
         Dim otherKey = Enumerable.Range(21, 16).Select(Function(x) CByte(x)).ToArray
