@@ -18,6 +18,7 @@ Module modFunkcii
         Dim encStream As New CryptoStream(MS, myRijndael.CreateEncryptor(key, AESIV), CryptoStreamMode.Write)
 
         encStream.Write(data, 0, data.Length)
+        encStream.FlushFinalBlock()
         FnEncrypt = MS.ToArray()
 
         encStream.Close()
@@ -284,9 +285,9 @@ Module modFunkcii
                 h = bm.Height / 148
                 w = bm.Width / h
                 h = 148
-                If bm.Width > 124 Then 'and width is over boundaries
-                    w = bm.Width / 124
-                    h = bm.Height / w
+                If w > 124 Then 'and width is over boundaries
+                    w = w / 124
+                    h = h / w
                     w = 124
                 End If
             ElseIf bm.Width > 124 Then 'if width is to big
