@@ -94,6 +94,10 @@ Public Module modKeyManagerSettings
                         Case "AutoCheckNewSoftwareVersion" : .AutoCheckNewSoftwareVersion = CBool(propertyValue)
                         Case "AutoCheckLastDate" : .AutoCheckLastDate = CDate(propertyValue)
                         Case "AutoCheckPeriod" : .AutoCheckPeriod = propertyValue
+                        Case "AutoLogin" : .AutoLogin = CBool(propertyValue)
+                        Case "AutoLoginName" : .AutoLoginName = propertyValue
+                        Case "AutoLoginPassword" : .AutoLoginPassword = propertyValue
+                        Case "AutoLoginSite" : .AutoLoginSite = propertyValue
                         Case "Printer" : .Printer = propertyValue
                         Case "CardPrintProject" : .CardPrintProject = propertyValue
                     End Select
