@@ -137,10 +137,10 @@ Public Class frmDatabaseSetup
         Cursor = Cursors.WaitCursor
 
         Dim sqlConnection As New SqlConnection
-        sqlConnection.ConnectionString = GetTestConnectionString(ComboBoxSQLEngine.SelectedIndex,
-            If(txtSQL_ConnectTimeout.Text = "", 0, CInt(txtSQL_ConnectTimeout.Text)),
-            chbUserInstance.Checked, txtSQL_Port.Text, txtSQL_IPAddress.Text, CInt(ComboBoxSecurity.SelectedValue), txtSQL_User.Text, txtSQL_Password.Text)
         Try
+            sqlConnection.ConnectionString = GetTestConnectionString(ComboBoxSQLEngine.SelectedIndex,
+                If(txtSQL_ConnectTimeout.Text = "", 0, CInt(txtSQL_ConnectTimeout.Text)),
+                chbUserInstance.Checked, txtSQL_Port.Text, txtSQL_IPAddress.Text, CInt(ComboBoxSecurity.SelectedValue), txtSQL_User.Text, txtSQL_Password.Text)
             ' A successful test needs a Sistem table with a Version row, not just a reachable
             ' server.
             Dim da As New SqlDataAdapter("Select Value1 FROM Sistem WHERE Parameter = 'Version'", sqlConnection)
@@ -160,24 +160,26 @@ Public Class frmDatabaseSetup
             ' This covers failures after Open, such as a failing Fill, so the connection is not
             ' left open.
             If sqlConnection.State = ConnectionState.Open Then sqlConnection.Close()
+            tlpMain.Enabled = True
+            Cursor = Cursors.Default
         End Try
-        tlpMain.Enabled = True
-        Cursor = Cursors.Default
     End Sub
 
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
         Try
+            Dim port As Integer = CInt(txtSQL_Port.Text)
+            Dim timeout As Integer = CInt(txtSQL_ConnectTimeout.Text)
             KMFrontDeskSettings.DBIsAccess = ComboBoxDBType.SelectedIndex = 0
             KMFrontDeskSettings.SQLUserInstance = chbUserInstance.Checked
             KMFrontDeskSettings.SQLEngine = ComboBoxSQLEngine.SelectedIndex
             KMFrontDeskSettings.SQLServerIPAddress = txtSQL_IPAddress.Text
-            ' Port and timeout text is converted implicitly. If conversion fails, the Catch shows
-            ' the message, the dialog stays open, and the settings assigned above keep their new
-            ' values.
-            KMFrontDeskSettings.SQLServerPort = txtSQL_Port.Text
+            ' Port and timeout text is converted before any setting is assigned. If conversion
+            ' fails, the Catch shows the message, the dialog stays open, and no setting is
+            ' changed.
+            KMFrontDeskSettings.SQLServerPort = port
             KMFrontDeskSettings.SQLUserID = txtSQL_User.Text
             KMFrontDeskSettings.SQLUserPassword = txtSQL_Password.Text
-            KMFrontDeskSettings.SQLTimeout = txtSQL_ConnectTimeout.Text
+            KMFrontDeskSettings.SQLTimeout = timeout
             KMFrontDeskSettings.SQLSecurity = CInt(ComboBoxSecurity.SelectedValue)
             Close()
         Catch ex As Exception
