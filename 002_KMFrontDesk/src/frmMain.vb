@@ -168,6 +168,7 @@ Public Class frmMain
                 ' If the SQL connection cannot be opened, the database setup dialog is shown
                 ' instead.
                 If Not OpenSQLConnection() Then BtnDatabaseSetup_Click(Me, Nothing)
+                If appisclosing Then Exit Sub
             End If
             Dim frmlogin As New frmLogin
             ' All site setup happens only after a successful login. Read Card and Replace Card
@@ -376,6 +377,7 @@ Public Class frmMain
 
     Private Sub btnAllGroups_Click(sender As Object, e As EventArgs) Handles btnAllGroups.Click
         ' Only groups inside groupFilter are selected here.
+        If String.IsNullOrEmpty(groupFilter) Then Exit Sub
         For Each row As DataRow In gdtDoorGroups.Select($"RedBr IN ({groupFilter})")
             row.Item("SelectedX") = True
         Next
@@ -383,6 +385,7 @@ Public Class frmMain
 
     Private Sub btnClearGroups_Click(sender As Object, e As EventArgs) Handles btnClearGroups.Click
         ' This clears SelectedX on every group row, including groups outside groupFilter.
+        If gdtDoorGroups Is Nothing Then Exit Sub
         For Each row As DataRow In gdtDoorGroups.Rows
             row.Item("SelectedX") = False
         Next
@@ -461,7 +464,10 @@ Public Class frmMain
                     ' string.
                     CardRow.Item("DoorGroups") = Join(Array.ConvertAll(selectedGroups.ToArray, Function(x) x.ToString), ",")
                     ' The database is updated only after the card write succeeds.
-                    If Not WriteUserCard(CardRow, "00000000000000") Then Exit Sub
+                    If Not WriteUserCard(CardRow, "00000000000000") Then
+                        CardRow.RejectChanges()
+                        Exit Sub
+                    End If
 
                     If Not modDatabase.fnDatabaseUpdate(modDatabase.gdtCards, modDatabase.gACC_DA_Cards, modDatabase.gSQL_DA_Cards) Then
                         MsgBox(My.Resources.FailToUpdateDatabase)
