@@ -112,6 +112,7 @@ Public Class frmReplaceGuestCard
                     Exit Sub
                 End If
 
+                Dim OldValues As Object() = CardRow.ItemArray
                 'copy from replace row
                 CardRow.Item("Options1") = 9
                 ' The new card takes over the old card's stay dates, description and rooms.
@@ -124,7 +125,13 @@ Public Class frmReplaceGuestCard
 
                 ' The old card is blacklisted and the database saved only when the write to the
                 ' new card returns True.
-                If WriteUserCard(CardRow, ReplaceCardRow("RedBr").ToString) Then
+                Dim Written As Boolean = False
+                Try
+                    Written = WriteUserCard(CardRow, ReplaceCardRow("RedBr").ToString)
+                Finally
+                    If Not Written Then CardRow.ItemArray = OldValues
+                End Try
+                If Written Then
                     ReplaceCardRow("Blacklisted") = True
                     ReplaceCardRow("ReplacedBy") = CardID.IDString
 
