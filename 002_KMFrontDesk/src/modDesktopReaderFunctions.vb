@@ -176,7 +176,7 @@ Module modDesktopReaderFunctions
                         Dim rowDoor = gdtDoors.Rows.Find(arrDoors(i))
                         If rowDoor IsNot Nothing Then
                             'Check if XPR door
-                            If IsXPRDevice(rowDoor("DeviceModel")) AndAlso (intCount < 6) Then
+                            If IsXPRDevice(rowDoor("DeviceModel")) AndAlso (intCount < 5) Then
                                 Array.ConstrainedCopy(BitConverter.GetBytes(arrDoors(i)), 0, AccessBlock, intCount * 3, 3)
                                 intCount += 1
                             End If
@@ -306,8 +306,10 @@ Module modDesktopReaderFunctions
 
                     For Each intPR In arrDoors
                         rowDoor = gdtDoors.Select(String.Format("RedBr = {0}", intPR)).FirstOrDefault
-                        If CInt(rowDoor("UZID")) > 0 Then ExitDoors.Add(rowDoor("UZID"))
-                        If rowDoor("ExitPath").ToString.Length > 0 Then ExitAreas.AddRange(Array.ConvertAll(Split(rowDoor("ExitPath").ToString, ","), Function(x) CInt(x)))
+                        If rowDoor IsNot Nothing Then
+                            If CInt(rowDoor("UZID")) > 0 Then ExitDoors.Add(rowDoor("UZID"))
+                            If rowDoor("ExitPath").ToString.Length > 0 Then ExitAreas.AddRange(Array.ConvertAll(Split(rowDoor("ExitPath").ToString, ","), Function(x) CInt(x)))
+                        End If
                     Next
 
                     ' Byte 14 holds the full UZ door count, set before the blocks below are
