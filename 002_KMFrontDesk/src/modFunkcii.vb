@@ -16,6 +16,7 @@ Module modFunkcii
 
         Dim cs As CryptoStream = New CryptoStream(ms, AES.CreateEncryptor(key, AESIV), CryptoStreamMode.Write)
         cs.Write(data, 0, data.Length)
+        cs.FlushFinalBlock()
 
         Dim encrypted() As Byte = ms.ToArray
         cs.Close()
