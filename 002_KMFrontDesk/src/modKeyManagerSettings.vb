@@ -100,6 +100,13 @@ Public Module modKeyManagerSettings
                         Case "Language"
                             .Language = myString
 
+                        Case "AutoLogin"
+                            .AutoLogin = CBool(myString)
+                        Case "AutoLoginName"
+                            .AutoLoginName = myString
+                        Case "AutoLoginPassword"
+                            .AutoLoginPassword = myString
+
                     End Select
                 Next
             End With
