@@ -198,7 +198,7 @@ Public Class frmCardTemplate
     End Sub
 
     Private Sub btnAllGroups_Click(sender As Object, e As EventArgs) Handles btnAllGroups.Click
-        For Each rowX As DataRow In dtDoorGroups.Rows
+        For Each rowX As DataRow In dtDoorGroups.Select("RedBr > 0")
             rowX.Item("SelectedX") = True
         Next
     End Sub
