@@ -49,13 +49,13 @@ Public Class frmEventsReport
 
     Private Sub dgvEvents_FilterStringChanged(sender As Object, e As EventArgs) Handles dgvEvents.FilterStringChanged
         ' The grid only produces the filter text; the BindingSource applies it.
-        bindingSource.Filter = dgvEvents.FilterString
+        If bindingSource IsNot Nothing Then bindingSource.Filter = dgvEvents.FilterString
     End Sub
 
     Private Sub dgvEvents_SortStringChanged(sender As Object, e As EventArgs) Handles dgvEvents.SortStringChanged
         ' The columns use programmatic sort mode, so sorting takes effect only through this
         ' assignment.
-        bindingSource.Sort = dgvEvents.SortString
+        If bindingSource IsNot Nothing Then bindingSource.Sort = dgvEvents.SortString
     End Sub
 
     Private Sub dgvEvents_DataError(sender As Object, e As DataGridViewDataErrorEventArgs) Handles dgvEvents.DataError
@@ -67,14 +67,14 @@ Public Class frmEventsReport
         Dim row As DataRow
         If KeyManagerSettings.DBIsAccess Then
             ' The end date is moved one day forward so events during the whole last chosen day
-            ' fall inside BETWEEN; a To of the 7th queries up to midnight starting the 8th. Access
-            ' takes date literals between # signs in M/d/yyyy order, so the invariant culture
-            ' keeps the local date format out of the SQL.
-            dtEvents = fnSet_DA_Events(String.Format("SELECT * FROM Events WHERE EventTime BETWEEN #{0}# AND #{1}#", dtpFrom.Value.ToString("M/d/yyyy", CultureInfo.InvariantCulture), dtpTo.Value.AddDays(1).ToString("M/d/yyyy", CultureInfo.InvariantCulture)))
+            ' are included; a To of the 7th queries up to, but not including, midnight starting
+            ' the 8th. Access takes date literals between # signs in M/d/yyyy order, so the
+            ' invariant culture keeps the local date format out of the SQL.
+            dtEvents = fnSet_DA_Events(String.Format("SELECT * FROM Events WHERE EventTime >= #{0}# AND EventTime < #{1}#", dtpFrom.Value.ToString("M/d/yyyy", CultureInfo.InvariantCulture), dtpTo.Value.AddDays(1).ToString("M/d/yyyy", CultureInfo.InvariantCulture)))
         Else
             ' The yyyyMMdd form is read by SQL Server the same way under any language setting,
             ' which is why it is used in the CONVERT calls instead of the local date format.
-            dtEvents = fnSet_DA_Events(String.Format("SELECT * FROM Events WHERE EventTime BETWEEN CONVERT(DATETIME,'{0}') AND CONVERT(DATETIME,'{1}')", dtpFrom.Value.ToString("yyyyMMdd", CultureInfo.InvariantCulture), dtpTo.Value.AddDays(1).ToString("yyyyMMdd", CultureInfo.InvariantCulture)))
+            dtEvents = fnSet_DA_Events(String.Format("SELECT * FROM Events WHERE EventTime >= CONVERT(DATETIME,'{0}') AND EventTime < CONVERT(DATETIME,'{1}')", dtpFrom.Value.ToString("yyyyMMdd", CultureInfo.InvariantCulture), dtpTo.Value.AddDays(1).ToString("yyyyMMdd", CultureInfo.InvariantCulture)))
         End If
         ' These columns are added before the loop fills them, and their names must match the
         ' DataPropertyName of the grid columns set in the designer.
@@ -124,8 +124,9 @@ Public Class frmEventsReport
                 .Filter = "PDF Files(*.pdf)|*.pdf",
                 .FileName = String.Format("{0}_{1} {2:yyyy.MM.dd HH_mm_ss}", SiteName, My.Resources.EventsReport, Now)}
             If oSaveFileDialog.ShowDialog = DialogResult.OK Then
-                createPdfDocument.Save(oSaveFileDialog.FileName, False)
-                If MessageBox.Show(My.Resources.OpenPDFQuestion, My.Resources.PDFCreated, MessageBoxButtons.OKCancel) = DialogResult.OK Then
+                Dim pdf As DataGridViewToPdf = createPdfDocument()
+                If pdf IsNot Nothing Then pdf.Save(oSaveFileDialog.FileName, False)
+                If pdf IsNot Nothing AndAlso MessageBox.Show(My.Resources.OpenPDFQuestion, My.Resources.PDFCreated, MessageBoxButtons.OKCancel) = DialogResult.OK Then
                     Process.Start(oSaveFileDialog.FileName)
                 End If
             End If
@@ -180,7 +181,8 @@ Public Class frmEventsReport
 
     Private Sub btnPrint_Click(sender As Object, e As EventArgs) Handles btnPrint.Click
         Try
-            createPdfDocument.Print()
+            Dim pdf As DataGridViewToPdf = createPdfDocument()
+            If pdf IsNot Nothing Then pdf.Print()
         Catch ex As Exception
             MsgBox(System.Reflection.MethodBase.GetCurrentMethod().Name & ", Exception: ," & ex.Message)
         End Try
