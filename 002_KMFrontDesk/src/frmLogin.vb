@@ -67,13 +67,14 @@ Public Class frmLogin
 
         Dim oleConnectionString As String = String.Format("Provider=Microsoft.ACE.OLEDB.12.0;Data Source={0}\Database\{1}.accdb;Jet OLEDB:Database Password=<database-password>", My.Application.Info.DirectoryPath, comboSite.Text)
 
-        Dim oleConnection As New OleDbConnection With {.ConnectionString = oleConnectionString}
+        Using oleConnection As New OleDbConnection With {.ConnectionString = oleConnectionString}
         oleConnection.Open()
 
         Dim oleAdapter As New OleDbDataAdapter("Select * FROM Operators WHERE Login = ? AND Lozinka = ?", oleConnection)
         oleAdapter.SelectCommand.Parameters.AddWithValue("?", txtUsername.Text)
         oleAdapter.SelectCommand.Parameters.AddWithValue("?", txtPassword.Text)
         oleAdapter.Fill(dt)
+        End Using
 
       Else
         Dim sqlAdapter As New SqlDataAdapter("Select TOP 1 * FROM Operators WHERE [Login] = @Login AND Lozinka = @Lozinka", gSQL_Connection)
