@@ -354,12 +354,13 @@ Public Class MDI_Main
     ''' </summary>
     Private Sub mnuChangePassword_Click(sender As Object, e As EventArgs) Handles mnuChangePassword.Click
         Try
-            Dim chPass As New frmChangePassword
+            Using chPass As New frmChangePassword
             If chPass.ShowDialog(Me) = DialogResult.OK Then
                 Dim dtOperators As DataTable = If(KeyManagerSettings.DBIsAccess, gdtOperators, fnSet_DA_Operators("SELECT * FROM Operators"))
                 dtOperators.Rows.Find(LoggedSite.OperatorRedBr)("Lozinka") = chPass.txtPasswordNew.Text
                 If fnDatabaseUpdate(dtOperators, gACC_DA_Operators, gSQL_DA_Operators) Then MsgBox(My.Resources.Passwordchanged)
             End If
+            End Using
         Catch ex As Exception
             MsgBox(Reflection.MethodBase.GetCurrentMethod.Name & ", Exception: ," & ex.Message)
         End Try
