@@ -23,8 +23,9 @@ Public Class frmBackupDatabase
     End Sub
 
     Private Sub btnSaveLocation_Click(sender As Object, e As EventArgs) Handles btnSaveLocation.Click
-        Dim folDialog As New FolderBrowserDialog With {.SelectedPath = txtFolder.Text}
+        Using folDialog As New FolderBrowserDialog With {.SelectedPath = txtFolder.Text}
         If folDialog.ShowDialog() = DialogResult.OK Then txtFolder.Text = folDialog.SelectedPath
+        End Using
     End Sub
 
     Private Sub btnBackup_Click(sender As Object, e As EventArgs) Handles btnBackup.Click
