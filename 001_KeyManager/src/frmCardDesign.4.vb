@@ -371,7 +371,9 @@ Partial Public Class frmCardDesign
                             End Using
                         End If
                         If Not RowZ("BackgroundImage") Is Nothing AndAlso Not IsDBNull(RowZ("BackgroundImage")) Then
-                            e.Graphics.DrawImage(fnImageFromBytes(CType(RowZ("BackgroundImage"), Byte())), RctPanel)
+                            Using imgBackground As Image = fnImageFromBytes(CType(RowZ("BackgroundImage"), Byte()))
+                                e.Graphics.DrawImage(imgBackground, RctPanel)
+                            End Using
                         End If
 
                     Case ControlTypes.DataLabel,
@@ -468,7 +470,9 @@ Partial Public Class frmCardDesign
                             End Using
                         End If
                         If Not RowZ("BackgroundImage") Is Nothing AndAlso Not IsDBNull(RowZ("BackgroundImage")) Then
-                            e.Graphics.DrawImage(fnImageFromBytes(CType(RowZ("BackgroundImage"), Byte())), rct)
+                            Using imgPicture As Image = fnImageFromBytes(CType(RowZ("BackgroundImage"), Byte()))
+                                e.Graphics.DrawImage(imgPicture, rct)
+                            End Using
                         End If
 
                 End Select
