@@ -53,6 +53,8 @@ Public Class ReportTests
         subWriteProgramLog(1002, "second", "")
         Using frm As New frmProgramLog
             frm.Show()
+            ' Sorting before the first report has nothing to sort.
+            frm.dgvEvents.BuildMenu(frm.colDetail1).Items(0).PerformClick()
             frm.dtpFrom.Value = Now.AddDays(-1)
             frm.dtpTo.Value = Now
             frm.btnReport.PerformClick()
@@ -102,8 +104,27 @@ Public Class ReportTests
         End Using
         Using docx = DocumentFormat.OpenXml.Packaging.WordprocessingDocument.Open(Path.Combine(folder, "log.docx"), False)
             Assert.Contains("exported entry", docx.MainDocumentPart.Document.Body.InnerText)
+            Assert.NotNull(docx.MainDocumentPart.Document.Body.Descendants(Of DocumentFormat.OpenXml.Wordprocessing.TableProperties)().First().TableWidth)
             Assert.Contains("ReportExport", docx.MainDocumentPart.HeaderParts.First().Header.InnerText)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub UsersListShowsAUserWithoutDepartment()
+        StartMsgBoxCatcher()
+        OpenNewSite("ReportNoDepartment")
+        LoggedSite.UserDetails = {"1", "2", "3", "4", "5", "6"}
+        Dim user As DataRow = gdtUsers.NewRow
+        user("RedBr") = 0
+        user("Name") = "No Department"
+        gdtUsers.Rows.Add(user)
+        fnDatabaseUpdateWithAutoincrement(gdtUsers, gACC_DA_Users, gSQL_DA_Users)
+        Using frm As New frmUsersListReport
+            frm.Show()
+            Assert.Contains("No Department", From r As DataGridViewRow In frm.dgvUsersList.Rows Select CStr(r.Cells("dgvcName").Value))
+        End Using
+        gACC_Connection.Close()
+        Assert.Empty(MsgBoxTexts)
     End Sub
 
 End Class
