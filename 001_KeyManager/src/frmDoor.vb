@@ -310,7 +310,7 @@ Public Class frmDoor
         ComboDoorGroups.Enabled = CheckMakeDoorGroup.Checked <> True
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button3.Click, Button4.Click
+    Private Sub SelectAllDays_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button3.Click, Button4.Click
         ' The Tag picks the period: "0" for period 1 and "1" for period 2.
         Dim index As Integer = CInt(DirectCast(sender, Button).Tag)
         For day As Integer = 0 To 7
@@ -318,7 +318,7 @@ Public Class frmDoor
         Next
     End Sub
 
-    Private Sub Button5_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button7.Click, Button8.Click
+    Private Sub ClearAllDays_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button7.Click, Button8.Click
         Dim index As Integer = CInt(DirectCast(sender, Button).Tag)
         For day As Integer = 0 To 7
             listActionDays(index)(day).Checked = False

@@ -213,7 +213,7 @@ Partial Public Class frmDoors
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub Button1_Click_1(sender As Object, e As EventArgs) Handles Button1.Click
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         If rowDoor Is Nothing Then Exit Sub
         Me.Cursor = Cursors.WaitCursor
 

@@ -341,7 +341,7 @@ Partial Public Class frmDoors
         End Try
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click, Button4.Click
+    Private Sub SelectAllDays_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click, Button4.Click
         ' Tag holds the schedule index, 0 or 1, into listActionDays.
         Dim n As Integer = CType(sender, Button).Tag
         For i = 0 To 7
@@ -349,7 +349,7 @@ Partial Public Class frmDoors
         Next
     End Sub
 
-    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click, Button8.Click
+    Private Sub ClearAllDays_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click, Button8.Click
         Dim n As Integer = CType(sender, Button).Tag
         For i = 0 To 7
             listActionDays(n)(i).Checked = False
