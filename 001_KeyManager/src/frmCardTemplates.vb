@@ -420,17 +420,14 @@ Public Class frmCardTemplates
 
     Sub fillDoorGroupsGrid()
         ' When the stored list is empty, every row is unselected.
+        Dim g As Integer() = {}
         If rowCardTemplate("DoorGroups").ToString.Length > 0 Then
             Dim b = Split(rowCardTemplate("DoorGroups").ToString, ",")
-            Dim g As Integer() = Array.ConvertAll(b, Function(x) CInt(x))
-            For Each row As DataRow In dtDoorGroups.Rows
-                row.Item("SelectedX") = g.Contains(CInt(row.Item("RedBr")))
-            Next
-        Else
-            For Each row As DataRow In dtDoorGroups.Rows
-                row.Item("SelectedX") = False
-            Next
+            g = Array.ConvertAll(b, Function(x) CInt(x))
         End If
+        For Each row As DataRow In dtDoorGroups.Rows
+            row.Item("SelectedX") = g.Contains(CInt(row.Item("RedBr")))
+        Next
     End Sub
 
     Sub fillDoorGroupRow()
@@ -446,31 +443,25 @@ Public Class frmCardTemplates
 
     'Floors
     Sub fillFloorsGrid()
+        Dim g As Integer() = {}
         If rowCardTemplate("Floors").ToString.Length > 0 Then
             Dim b = Split(rowCardTemplate("Floors").ToString, ",")
-            Dim g As Integer() = Array.ConvertAll(b, Function(x) CInt(x))
-            For Each row As DataRow In dtFloors.Rows
-                row.Item("SelectedX") = g.Contains(CInt(row.Item("RedBr")))
-            Next
-        Else
-            For Each row As DataRow In dtFloors.Rows
-                row.Item("SelectedX") = False
-            Next
+            g = Array.ConvertAll(b, Function(x) CInt(x))
         End If
+        For Each row As DataRow In dtFloors.Rows
+            row.Item("SelectedX") = g.Contains(CInt(row.Item("RedBr")))
+        Next
     End Sub
     'Buildings
     Sub fillBuildingsGrid()
+        Dim g As Integer() = {}
         If rowCardTemplate("Buildings").ToString.Length > 0 Then
             Dim b = Split(rowCardTemplate("Buildings").ToString, ",")
-            Dim g As Integer() = Array.ConvertAll(b, Function(x) CInt(x))
-            For Each row As DataRow In dtBuildings.Rows
-                row.Item("SelectedX") = g.Contains(CInt(row.Item("RedBr")))
-            Next
-        Else
-            For Each row As DataRow In dtBuildings.Rows
-                row.Item("SelectedX") = False
-            Next
+            g = Array.ConvertAll(b, Function(x) CInt(x))
         End If
+        For Each row As DataRow In dtBuildings.Rows
+            row.Item("SelectedX") = g.Contains(CInt(row.Item("RedBr")))
+        Next
     End Sub
     Sub SaveCard()
 

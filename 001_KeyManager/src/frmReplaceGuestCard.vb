@@ -130,11 +130,7 @@ Public Class frmReplaceGuestCard
         Return
       End If
 
-      Dim changedCols = {"Options1", "ValidEnd", "ValidStart", "Replacing", "Detail1", "GuestRooms"}
-      Dim oldValues(changedCols.Length - 1) As Object
-      For i = 0 To changedCols.Length - 1
-        oldValues(i) = drNewCard(changedCols(i))
-      Next
+      Dim oldValues As Object() = drNewCard.ItemArray
 
       drNewCard("Options1") = 9
       drNewCard("ValidEnd") = drCurrentCard("ValidEnd")
@@ -149,11 +145,7 @@ Public Class frmReplaceGuestCard
       Try
         written = WriteUserCard(True, True, dtDoors, drNewCard, drCurrentCard("RedBr").ToString)
       Finally
-        If Not written Then
-          For i = 0 To changedCols.Length - 1
-            drNewCard(changedCols(i)) = oldValues(i)
-          Next
-        End If
+        If Not written Then drNewCard.ItemArray = oldValues
       End Try
       If written Then
         drCurrentCard("Blacklisted") = True
