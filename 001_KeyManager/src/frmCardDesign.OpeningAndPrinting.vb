@@ -34,7 +34,7 @@ Partial Public Class frmCardDesign
 
             Dim bf As BinaryFormatter
             Using fs As New FileStream(strFullPathFileName, FileMode.Open, FileAccess.Read)
-                bf = New BinaryFormatter
+                bf = New BinaryFormatter With {.Binder = New CardDesignBinder}
                 dtDesignTemp = DirectCast(bf.Deserialize(fs), DataTable)
             End Using
 

@@ -333,7 +333,7 @@ Public Class frmCardPrint
             dtDesign = Nothing
             Using inFileStream As New FileStream(My.Application.Info.DirectoryPath & "\Card designs\" & tscomboDesign.Text & ".idcard", FileMode.Open, FileAccess.Read)
                 'A BinaryFormatter that converts the Byte data back into the original DataTable, with Columns and Rows.
-                Dim myDeserializer As New BinaryFormatter
+                Dim myDeserializer As New BinaryFormatter With {.Binder = New CardDesignBinder}
                 'Pass the deserializer the stream and cast the result back onto the dtDesign DataTable.
                 dtDesign = CType(myDeserializer.Deserialize(inFileStream), DataTable)
                 myDeserializer = Nothing

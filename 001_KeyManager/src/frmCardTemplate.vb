@@ -183,7 +183,7 @@ Public Class frmCardTemplate
     End Sub
 
     Private Sub dgvGroups_CellMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles dgvGroups.CellMouseClick
-        If e.ColumnIndex = colGroupSelectOFF.Index Then
+        If e.RowIndex >= 0 AndAlso e.ColumnIndex = colGroupSelectOFF.Index Then
             Dim intSelectedRowRedBr = CInt(dgvGroups.Item(ColRedBrGroup.Index, e.RowIndex).Value)
             ' Rows.Find needs RedBr as the primary key of dtDoorGroups.
             dtDoorGroups.Rows.Find(intSelectedRowRedBr).Item("SelectedX") = False
@@ -191,7 +191,7 @@ Public Class frmCardTemplate
     End Sub
 
     Private Sub dgvGroupsOFF_CellMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles dgvGroupsOFF.CellMouseClick
-        If e.ColumnIndex = colGroupSelectON.Index Then
+        If e.RowIndex >= 0 AndAlso e.ColumnIndex = colGroupSelectON.Index Then
             Dim intSelectedRowRedBr = CInt(dgvGroupsOFF.Item(ColRedBrGroupOFF.Index, e.RowIndex).Value)
             dtDoorGroups.Rows.Find(intSelectedRowRedBr).Item("SelectedX") = True
         End If
@@ -210,7 +210,7 @@ Public Class frmCardTemplate
     End Sub
 
     Private Sub dgvFloors_CellMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles dgvFloors.CellMouseClick
-        If e.ColumnIndex = colSelectFloor.Index Then
+        If e.RowIndex >= 0 AndAlso e.ColumnIndex = colSelectFloor.Index Then
             Dim intSelectedRowRedBr = CInt(dgvFloors.Item(colRedBrFlors.Index, e.RowIndex).Value)
             dtFloors.Rows.Find(intSelectedRowRedBr).Item("SelectedX") = False
         End If
@@ -219,7 +219,7 @@ Public Class frmCardTemplate
     Private Sub dgvFloorsOFF_CellMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles dgvFloorsOFF.CellMouseClick
         ' The cap of 8 must match the 8 shown in the floor header text. A click is ignored once 8
         ' floors are selected.
-        If e.ColumnIndex = colSelectFloorOFF.Index AndAlso dgvFloors.RowCount < 8 Then
+        If e.RowIndex >= 0 AndAlso e.ColumnIndex = colSelectFloorOFF.Index AndAlso dgvFloors.RowCount < 8 Then
             Dim intSelectedRowRedBr = CInt(dgvFloorsOFF.Item(colRedBrFlorsOFF.Index, e.RowIndex).Value)
             dtFloors.Rows.Find(intSelectedRowRedBr).Item("SelectedX") = True
         End If
@@ -233,7 +233,7 @@ Public Class frmCardTemplate
     End Sub
 
     Private Sub dgvBuildings_CellMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles dgvBuildings.CellMouseClick
-        If e.ColumnIndex = colSelectBuilding.Index Then
+        If e.RowIndex >= 0 AndAlso e.ColumnIndex = colSelectBuilding.Index Then
             Dim intSelectedRowRedBr = CInt(dgvBuildings.Item(colRedBrBuildings.Index, e.RowIndex).Value)
             dtBuildings.Rows.Find(intSelectedRowRedBr).Item("SelectedX") = False
         End If
@@ -241,7 +241,7 @@ Public Class frmCardTemplate
 
     Private Sub dgvBuildingsOFF_CellMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles dgvBuildingsOFF.CellMouseClick
         ' The cap of 16 must match the 16 shown in the building header text.
-        If e.ColumnIndex = colSelectBuildingOFF.Index AndAlso dgvBuildings.RowCount < 16 Then
+        If e.RowIndex >= 0 AndAlso e.ColumnIndex = colSelectBuildingOFF.Index AndAlso dgvBuildings.RowCount < 16 Then
             Dim intSelectedRowRedBr = CInt(dgvBuildingsOFF.Item(colRedBrBuildingsOFF.Index, e.RowIndex).Value)
             dtBuildings.Rows.Find(intSelectedRowRedBr).Item("SelectedX") = True
         End If

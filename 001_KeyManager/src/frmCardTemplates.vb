@@ -235,14 +235,14 @@ Public Class frmCardTemplates
 
     'Groups
     Private Sub dgvGroups_CellMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles dgvGroups.CellMouseClick
-        If e.ColumnIndex = colGroupSelectOFF.Index Then
+        If e.RowIndex >= 0 AndAlso e.ColumnIndex = colGroupSelectOFF.Index Then
             ' Rows.Find requires dtDoorGroups to have a primary key on RedBr.
             dtDoorGroups.Rows.Find(CInt(dgvGroups.Item(ColRedBrGroup.Index, e.RowIndex).Value))("SelectedX") = False
         End If
     End Sub
 
     Private Sub dgvGroupsOFF_CellMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles dgvGroupsOFF.CellMouseClick
-        If e.ColumnIndex = colGroupSelectON.Index Then
+        If e.RowIndex >= 0 AndAlso e.ColumnIndex = colGroupSelectON.Index Then
             dtDoorGroups.Rows.Find(CInt(dgvGroupsOFF.Item(ColRedBrGroupOFF.Index, e.RowIndex).Value))("SelectedX") = True
         End If
     End Sub
@@ -266,7 +266,7 @@ Public Class frmCardTemplates
 
     'Floor
     Private Sub dgvFloors_CellMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles dgvFloors.CellMouseClick
-        If e.ColumnIndex = colSelectFloor.Index Then
+        If e.RowIndex >= 0 AndAlso e.ColumnIndex = colSelectFloor.Index Then
             dtFloors.Rows.Find(CInt(dgvFloors.Item(colRedBrFlors.Index, e.RowIndex).Value))("SelectedX") = False
         End If
     End Sub
@@ -274,7 +274,7 @@ Public Class frmCardTemplates
     Private Sub dgvFloorsOFF_CellMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles dgvFloorsOFF.CellMouseClick
         ' A floor can be added only while fewer than 8 are selected, which matches the limit shown
         ' in the header. Clicks beyond the limit do nothing.
-        If e.ColumnIndex = colSelectFloorOFF.Index AndAlso dgvFloors.RowCount < 8 Then
+        If e.RowIndex >= 0 AndAlso e.ColumnIndex = colSelectFloorOFF.Index AndAlso dgvFloors.RowCount < 8 Then
             dtFloors.Rows.Find(CInt(dgvFloorsOFF.Item(colRedBrFlorsOFF.Index, e.RowIndex).Value))("SelectedX") = True
         End If
     End Sub
@@ -292,7 +292,7 @@ Public Class frmCardTemplates
     End Sub
     'Buildings
     Private Sub dgvBuildings_CellMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles dgvBuildings.CellMouseClick
-        If e.ColumnIndex = colSelectBuilding.Index Then
+        If e.RowIndex >= 0 AndAlso e.ColumnIndex = colSelectBuilding.Index Then
             dtBuildings.Rows.Find(CInt(dgvBuildings.Item(colRedBrBuildings.Index, e.RowIndex).Value))("SelectedX") = False
         End If
     End Sub
@@ -300,7 +300,7 @@ Public Class frmCardTemplates
     Private Sub dgvBuildingsOFF_CellMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles dgvBuildingsOFF.CellMouseClick
         ' A building can be added only while fewer than 16 are selected, which matches the limit
         ' shown in the header.
-        If e.ColumnIndex = colSelectBuildingOFF.Index AndAlso dgvBuildings.RowCount < 16 Then
+        If e.RowIndex >= 0 AndAlso e.ColumnIndex = colSelectBuildingOFF.Index AndAlso dgvBuildings.RowCount < 16 Then
             dtBuildings.Rows.Find(CInt(dgvBuildingsOFF.Item(colRedBrBuildingsOFF.Index, e.RowIndex).Value))("SelectedX") = True
         End If
     End Sub

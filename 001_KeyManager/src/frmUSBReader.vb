@@ -384,6 +384,9 @@ Public Class frmUSBReader
 
 
     Private Sub lblUlockCom_TextChanged(ByVal sender As Object, ByVal e As EventArgs)
+        ' The lock has gone or moved, so the port it was on is closed; the next exchange opens the
+        ' one now shown.
+        If comPort.IsOpen Then comPort.Close()
         flpUlock.Enabled = (lblUlockCom.Text <> My.Resources.NotDetected)
 
         If lblUlockCom.Text <> My.Resources.NotDetected Then
@@ -432,7 +435,7 @@ Public Class frmUSBReader
         Try
 
             ' The port name is taken from lblUlockCom, so that label must hold a bare port name
-            ' such as "COM5". The port stays open between calls.
+            ' such as "COM5". The port stays open between calls until that label changes.
             If comPort Is Nothing OrElse Not comPort.IsOpen Then
                 comPort.PortName = lblUlockCom.Text
                 comPort.Open()
@@ -470,7 +473,9 @@ Public Class frmUSBReader
             ' the error code. The two CRC bytes follow on the wire and are read separately.
             Dim receiveData(Length) As Byte
             receiveData(0) = CByte(Length)
-            comPort.Read(receiveData, 1, Length)
+            For i As Integer = 1 To Length
+                receiveData(i) = CByte(comPort.ReadByte())
+            Next
 
             Dim rcv_command = receiveData(1)
             If command <> rcv_command Then
@@ -485,7 +490,8 @@ Public Class frmUSBReader
             End If
 
             Dim rcv_Crc(1) As Byte
-            comPort.Read(rcv_Crc, 0, 2)
+            rcv_Crc(0) = CByte(comPort.ReadByte())
+            rcv_Crc(1) = CByte(comPort.ReadByte())
             Dim crc = BitConverter.ToUInt16(rcv_Crc, 0)
 
             Dim calc_crc = BitConverter.ToUInt16(modCRC.fnCRC(receiveData, 0, receiveData.Length), 0)

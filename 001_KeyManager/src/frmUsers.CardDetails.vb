@@ -59,7 +59,7 @@ Partial Public Class frmUsers
         ' minutes and drops the seconds. For example, 10:32:29 becomes 10:30 and 10:32:30 becomes
         ' 10:35.
         dt = dt.AddSeconds(150)
-        dtpTo.Value = dt.Date.AddHours(dt.Hour).AddMinutes(dt.Minute \ 5 * 5)
+        dtpTo.Value = dt.Date.AddHours(dt.Hour).AddMinutes((dt.Minute \ 5) * 5)
     End Sub
 
     Private Sub btnTZInfo_Click(sender As Object, e As EventArgs) Handles btnTZInfo.Click
@@ -194,7 +194,7 @@ Partial Public Class frmUsers
         ' Same rounding as the end time. 150 seconds is half of a 5-minute step, so 08:07:30
         ' becomes 08:10 and 08:07:29 becomes 08:05.
         dt = dt.AddSeconds(150)
-        dtpFrom.Value = dt.Date.AddHours(dt.Hour).AddMinutes(dt.Minute \ 5 * 5)
+        dtpFrom.Value = dt.Date.AddHours(dt.Hour).AddMinutes((dt.Minute \ 5) * 5)
     End Sub
 
 #End Region

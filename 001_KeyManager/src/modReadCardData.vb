@@ -186,7 +186,7 @@ Module modReadCardData
                                 ' Bytes 3 and 4 hold the blacklist count. When it is non-zero,
                                 ' files 11 to 13 are appended in order, 2592 bytes each, stopping
                                 ' at the first one that fails.
-                                If readResult.BlockData(3) + readResult.BlockData(4) > 0 Then
+                                If BitConverter.ToUInt16(readResult.BlockData, 3) > 0 Then
                                     For i As Byte = &HB To 13
                                         readResult = USBReader.DesfireReadFile(DesfireAPPID, i, 0, 2592, 1, HEP)
                                         If readResult.ErrorCode = GeneralErrorCodes.Ok Then
@@ -678,7 +678,7 @@ readNewCard:
         ' either way.
         strTemp = strTemp & vbCrLf & If(Data(6) = 0, My.Resources.Resources.ReadClockFromLock, My.Resources.Resources.repTime) & ": " & SecondsToDate(BitConverter.ToUInt32(Data, 16))
 
-        If Data(32) = 0 Then
+        If Data(7) = 0 Then
             strTemp = strTemp & vbCrLf & "DST OFF"
         Else
             ' Bytes 7 to 15 hold the delta and two rules in the same layout as the config card's
@@ -861,7 +861,7 @@ readNewCard:
             If (Data(64) And 1) = 0 Then
                 strTemp = strTemp & vbCrLf & My.Resources.Resources.DoorType & ": " & If(Alrevo, My.Resources.Resources.AlrevoRoom, My.Resources.Resources.Room)
                 strTemp = strTemp & vbCrLf & My.Resources.Resources.CommonDoorsGroup & ":"
-                ' Cleared so the flag bit is not listed as group 16.
+                ' Cleared so the flag bit is not listed as group 128.
                 Data(64) = Data(64) And 254UI
                 Dim bytTemp As Byte
                 Dim intID As Integer
@@ -874,7 +874,7 @@ readNewCard:
                     dtblDoorGroups = fnSet_DA_DoorGroups()
                 End If
                 ' Bit j of byte 80 + n is group n * 8 + j; bit j of byte 64 + n in the next loop
-                ' is group n * 8 + j + 16.
+                ' is group n * 8 + j + 128.
                 For i1 As Integer = 0 To 15
                     bytTemp = Data(i1 + 80)
                     For j As Integer = 0 To 7
@@ -889,7 +889,7 @@ readNewCard:
                     bytTemp = Data(i2 + 64)
                     For j As Integer = 0 To 7
                         If (bytTemp And 1 << j) > 0 Then
-                            intID = i2 * 8 + j + 16
+                            intID = i2 * 8 + j + 128
                             dtblDGRow = dtblDoorGroups.Rows.Find(intID)
                             strTemp = strTemp & vbCrLf & vbTab & intID & " - " & If(Not dtblDGRow Is Nothing, dtblDGRow("Name").ToString, My.Resources.Resources.Unknown)
                         End If

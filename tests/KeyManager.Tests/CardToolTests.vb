@@ -13,6 +13,7 @@ Public Class CardToolTests
     Private EventCardForXPR As Boolean = True
     Private TemplateName As String
     Private CardDetailsText As String
+    Private HeaderClickError As Exception
     Private main As MDI_Main
     Private ReadOnly Opened As New List(Of Form)
 
@@ -35,6 +36,7 @@ Public Class CardToolTests
                 Handled.Add(f)
                 Dim frm = DirectCast(f, frmCardTemplate)
                 frm.txtName.Text = TemplateName
+                HeaderClickError = HeaderClick(frm, frm.dgvGroupsOFF, frm.colGroupSelectON.Index)
                 ClickCell(frm.dgvGroupsOFF, frm.colGroupSelectON.Index, 0)
                 frm.btnSave.PerformClick()
                 If frm.DialogResult = DialogResult.None Then frm.Close()
@@ -196,6 +198,14 @@ Public Class CardToolTests
         Assert.Equal({Key_Manager.My.Resources.CardCreated, Key_Manager.My.Resources.EventsDownloaded}, MsgBoxTexts)
     End Sub
 
+    ''' <summary>A click on a column header as the Windows grid hands it to the form's handler, with
+    ''' row -1 (Mono's grid raises none for headers).</summary>
+    Private Shared Function HeaderClick(frm As Form, grid As DataGridView, column As Integer) As Exception
+        Dim args As New DataGridViewCellMouseEventArgs(column, -1, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+        Dim handler = frm.GetType().GetMethod(grid.Name & "_CellMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Return Record.Exception(Sub() handler.Invoke(frm, {grid, args}))
+    End Function
+
     <Fact>
     Public Sub CardTemplateIsAddedEditedAndDeleted()
         StartMsgBoxCatcher()
@@ -210,6 +220,9 @@ Public Class CardToolTests
         frm.btnAdd.PerformClick()
         Dim saved As DataRow = fnSet_DA_CardTemplates("SELECT * FROM CardTemplates").Rows(0)
         Assert.Equal({"Staff", "1", "0"}, {CStr(saved("Name")), CStr(saved("DoorGroups")), CStr(saved("AccessType"))})
+        ' A click on the header of a select column moves no group, in the dialog or in the list.
+        Assert.Null(HeaderClickError)
+        Assert.Null(HeaderClick(frm, frm.dgvGroupsOFF, frm.colGroupSelectON.Index))
 
         frm.dgvCardTemplates.CurrentCell = frm.dgvCardTemplates.Rows(0).Cells(frm.colName.Index)
         ' A template of rooms shows the logo, not a list of floors or buildings.

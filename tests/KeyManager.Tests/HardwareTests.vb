@@ -259,9 +259,13 @@ Public Class HardwareTests
         gdtHolidays.Rows(0)("HolidayEnabled") = True
         gdtHolidays.Rows(0)("HolidayStart") = #12/24/2026#
         gdtHolidays.Rows(0)("HolidayEnd") = #1/2/2027#
+        ' A room in a door group numbered above 127, which the config card keeps in its other block.
+        gdtDoorGroups.Rows.Add(130, "West wing")
+        fnDatabaseUpdate(gdtDoorGroups, gACC_DA_DoorGroups, gSQL_DA_DoorGroups)
         DoorFill = Sub(d)
                        DoorDialog("Back door", 6)(d)
                        d.CheckHolidays.Checked = True
+                       d.ComboDoorGroups.SelectedValue = 130
                    End Sub
         AddDoor(frm)
         frm.TabControlDoor.SelectedTab = frm.TabPageCards
@@ -278,6 +282,7 @@ Public Class HardwareTests
             Assert.StartsWith(R.GetString(card.Kind), shown)
             Assert.Contains($"{R.GetString("repDoor")} - {card.Door}", shown)
             If card.Button Is frm.btnConfigCard Then Assert.Contains($"24 {R.GetString("Month12")} - 2 {R.GetString("Month1")}", shown)
+            If card.Button Is frm.btnConfigCard Then Assert.Contains($"{vbTab}130 - West wing", shown)
         Next
 
         ' The config card on a sector card: four sectors after the site's card sector, under the site key.

@@ -152,6 +152,19 @@ Public Class ServiceCardTests
         Assert.EndsWith($"{Key_Manager.My.Resources.Blacklisted}: 1{vbCrLf}{vbTab}0422222222222B", firstFamilyCard)
         Assert.Null(text)
         Assert.EndsWith($"{Key_Manager.My.Resources.Blacklisted} 1{vbCrLf}{vbCrLf}2", secondFamily)
+
+        ' 511 cards: the two count bytes, FF 01, add up to more than one byte holds.
+        Dim chosen = gdtCards.Rows.Find("0422222222222B")
+        For n As Integer = 1 To 510
+            Dim copy = gdtCards.NewRow
+            copy.ItemArray = chosen.ItemArray
+            copy("RedBr") = n.ToString("X14")
+            gdtCards.Rows.Add(copy)
+        Next
+        HotelSite.PutCard("desfire:04F8F8F8F8F8F8")
+        blacklist.btnWriteCard.PerformClick()
+        HotelSite.ReadBack()
+        Assert.Contains($"{Key_Manager.My.Resources.Blacklisted}: 511{vbCrLf}{vbTab}0422222222222B", MsgBoxTexts.Last)
     End Sub
 
     <Fact>

@@ -93,6 +93,12 @@ Public Class UsersTests
         frm.TabControlUsers.SelectedTab = frm.TabCards
         frm.btnAddCard.PerformClick()
         frm.btnAllGroups.PerformClick()
+        ' Times typed into the pickers are rounded to five minutes when the operator leaves them.
+        frm.dtpFrom.Value = Today.AddHours(8).AddMinutes(7).AddSeconds(30)
+        frm.dtpTo.Value = Today.AddDays(30).AddHours(10).AddMinutes(32)
+        For Each picker In {frm.dtpFrom, frm.dtpTo}
+            GetType(Control).GetMethod("OnLeave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(picker, {EventArgs.Empty})
+        Next
         frm.btnWriteCard.PerformClick()
 
         Dim alice As DataRow = fnSet_DA_Users("SELECT * FROM Users").Select("Name = 'Alice'").Single
@@ -100,6 +106,7 @@ Public Class UsersTests
         Assert.Equal("04A1B2C3D4E5F6", card("RedBr"))
         Assert.Equal(CInt(alice("RedBr")), CInt(card("Owner")))
         Assert.Equal("1", card("DoorGroups"))
+        Assert.Equal({Today.AddHours(8).AddMinutes(10), Today.AddDays(30).AddHours(10).AddMinutes(30)}, {CDate(card("ValidStart")), CDate(card("ValidEnd"))})
         Assert.Equal({Key_Manager.My.Resources.CardCreated, Key_Manager.My.Resources.CardCreated}, MsgBoxTexts)
         ' The card now holds the site's files: the program reads its credit back.
         Dim credit As CardCreditInfo = ReadCardCredit()
