@@ -281,8 +281,10 @@ Public Class HardwareTests
             Dim shown = ReadCard()
             Assert.StartsWith(R.GetString(card.Kind), shown)
             Assert.Contains($"{R.GetString("repDoor")} - {card.Door}", shown)
-            If card.Button Is frm.btnConfigCard Then Assert.Contains($"24 {R.GetString("Month12")} - 2 {R.GetString("Month1")}", shown)
-            If card.Button Is frm.btnConfigCard Then Assert.Contains($"{vbTab}130 - West wing", shown)
+            If card.Button Is frm.btnConfigCard Then
+                Assert.Contains($"24 {R.GetString("Month12")} - 2 {R.GetString("Month1")}", shown)
+                Assert.Contains($"{vbTab}130 - West wing", shown)
+            End If
         Next
 
         ' The config card on a sector card: four sectors after the site's card sector, under the site key.
